@@ -109,11 +109,11 @@ Public Class BidderOperations
         ' AutoBidNumber is a floor that only moves up. Example: highest BidNum 41 with a setting
         ' of 30 returns 42 and saves 42. With a setting of 50 it returns 50 unsaved, so repeat
         ' calls keep returning 50 until a bidder with that number is stored.
-        If x > SettingOperations.Settings.AutoBidNumber Then
-            SettingOperations.Settings.AutoBidNumber = x
-            SettingOperations.SaveGeneralSettings()
+        If x > DAL.SettingOperations.Settings.AutoBidNumber Then
+            DAL.SettingOperations.Settings.AutoBidNumber = x
+            DAL.SettingOperations.SaveGeneralSettings()
         Else
-            x = SettingOperations.Settings.AutoBidNumber
+            x = DAL.SettingOperations.Settings.AutoBidNumber
         End If
         Return x
     End Function

@@ -75,12 +75,12 @@ Public Class CreditCard
 
     Sub New(ByVal sCardScan As String)
         If sCardScan Is Nothing Then
-            Throw New EpnException("Card Read Error. No data present.")
+            Throw New cEpn.EpnException("Card Read Error. No data present.")
         End If
 
         ' A swipe containing E? is rejected before any parsing.
         If sCardScan.Contains("E?") Then
-            Throw New EpnException("Card Read Error.")
+            Throw New cEpn.EpnException("Card Read Error.")
         End If
         ParseScan(sCardScan)
 
@@ -97,7 +97,7 @@ Public Class CreditCard
 
     Public Shared Sub ValidateCCMonth(ByVal ccMonth As Integer)
         If (ccMonth < 1) Or (ccMonth > 12) Then
-            Throw New EpnException("Invalid Credit Card Month")
+            Throw New cEpn.EpnException("Invalid Credit Card Month")
         End If
     End Sub
 
@@ -109,7 +109,7 @@ Public Class CreditCard
     Public Shared Sub ValidateCCYear(ByVal ccMonth As Integer)
         ' Two-digit years only: 00 and anything above 99 throw.
         If (ccMonth < 1) Or (ccMonth > 99) Then
-            Throw New EpnException("Invalid Credit Card Year")
+            Throw New cEpn.EpnException("Invalid Credit Card Year")
         End If
     End Sub
 

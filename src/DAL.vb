@@ -58,12 +58,12 @@ Module DAL
         End Get
     End Property
     ''' <summary>
-    ''' Keeps the trailing backslash, e.g. "C:\App\q.exe" gives "C:\App\". A path with no backslash
+    ''' Keeps the trailing "\" or "/", e.g. "C:\App\q.exe" gives "C:\App\". A path with neither
     ''' gives "" because -1 + 1 = 0, and a Nothing path throws and is caught, also giving "".
     ''' </summary>
     Public Function GetDirFromPath(ByVal path As String) As String
         Try
-            Return path.Substring(0, path.LastIndexOf("\") + 1)
+            Return path.Substring(0, path.LastIndexOfAny("\/".ToCharArray()) + 1)
         Catch ex As Exception
             Return ""
         End Try

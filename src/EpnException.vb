@@ -1,5 +1,5 @@
 ''' <summary>
-''' Raised when writing a POST body fails; only the message is kept.
+''' The older name of cEpn.EpnException, which the card and HTTP code throw; only the message is kept.
 ''' </summary>
 Public Class EpnException : Inherits ApplicationException
 

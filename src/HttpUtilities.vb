@@ -51,7 +51,7 @@ Public Class HttpUtilities
 			writer = New StreamWriter(httpWReq.GetRequestStream())
 			writer.Write(parameters)
 		Catch ex As Exception
-			Throw New EpnException(ex.Message)
+			Throw New cEpn.EpnException(ex.Message)
 		Finally
 			' Closing the writer flushes the body and ends the request stream, which must
 			' happen before GetResponse.

@@ -20,8 +20,8 @@ Public Class frmBatchProcessing
 
         ' Credentials come from settings after the data load.
         GetData()
-        txtBatchScreenClientCode.Text = DAL.SettingOperations.Settings.RalbetoClientCode
-        txtBatchScreenPassword.Text = DAL.SettingOperations.Settings.RalbetoPw
+        txtBatchScreenClientCode.Text = DAL.SettingOperations.Settings.SmsClientCode
+        txtBatchScreenPassword.Text = DAL.SettingOperations.Settings.SmsPw
 
     End Sub
     Private Sub GetData()
@@ -210,7 +210,7 @@ Public Class frmBatchProcessing
         Else
 
             ' The text box values are used, so credentials typed but not yet saved take effect.
-            Dim epn As New cEpn(txtBatchScreenClientCode.Text.Trim, txtBatchScreenPassword.Text.Trim, DAL.SettingOperations.Settings.RalbetoServer)
+            Dim epn As New cEpn(txtBatchScreenClientCode.Text.Trim, txtBatchScreenPassword.Text.Trim, DAL.SettingOperations.Settings.SmsServer)
             Dim errorCnt As Integer = 0
             For Each row As DataRow In BidderActiveList
                 Try
@@ -414,7 +414,7 @@ Public Class frmBatchProcessing
                 End If
             End If
 
-            Dim epn As New cEpn(txtBatchScreenClientCode.Text.Trim, txtBatchScreenPassword.Text.Trim, DAL.SettingOperations.Settings.RalbetoServer)
+            Dim epn As New cEpn(txtBatchScreenClientCode.Text.Trim, txtBatchScreenPassword.Text.Trim, DAL.SettingOperations.Settings.SmsServer)
             For Each row As DataRow In BidderActiveList
               
                 Try

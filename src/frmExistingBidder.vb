@@ -1,4 +1,4 @@
-Imports qCheckDriver
+Imports qCheck
 
 ''' <summary>
 ''' Lists every payment source on file for one bid number. Each button tells the caller what
@@ -130,7 +130,7 @@ Public Class frmExistingBidder
 
         Dim oID As Guid = grd.CurrentRow.Cells("colDBID").Value
 
-        Dim lBidder = qCheckDriver.DAL.BidderOperations.GetBidder(oID.ToString)
+        Dim lBidder = qCheck.DAL.BidderOperations.GetBidder(oID.ToString)
 
 
         ' A Limit of 0 skips this check. With a Limit of 500, an amount of 600 is refused and the
@@ -154,7 +154,7 @@ Public Class frmExistingBidder
 
         End With
         Dim c As New CSVData
-        c.LoadCSV(qCheckDriver.DAL.GetInstallPath() & "\qCheck.DB", True)
+        c.LoadCSV(qCheck.DAL.GetInstallPath() & "\qCheck.DB", True)
         Dim flag As Boolean = False
         For x As Integer = 0 To c.CSVDataSet.Tables(0).Rows.Count - 1
             If c.CSVDataSet.Tables(0).Rows(x).Item(0).ToString = oID.ToString Then
@@ -163,7 +163,7 @@ Public Class frmExistingBidder
                 c.CSVDataSet.Tables(0).Rows.Remove(c.CSVDataSet.Tables(0).Rows(x))
                 c.CSVDataSet.Tables(0).Rows.Add(Vals)
                 c.CSVDataSet.AcceptChanges()
-                c.SaveAsCSV(qCheckDriver.DAL.GetInstallPath() & "\qCheck.DB")
+                c.SaveAsCSV(qCheck.DAL.GetInstallPath() & "\qCheck.DB")
                 flag = True
             End If
         Next

@@ -30,7 +30,7 @@ Partial Public Class frmMain
     ''' <remarks></remarks>
     Private Sub frmMain_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim ccType As String
-        Dim qCheckMode = CType(SettingOperations.Settings.qCheckMode, SettingOperations.qCheckModeEnum)
+        Dim qCheckMode = CType(DAL.SettingOperations.Settings.qCheckMode, SettingOperations.qCheckModeEnum)
         Try
             'from datalogic sheet
             '>> Option 1, Send Track 1, Track 2, and Track 3 | LineFeed -
@@ -67,7 +67,7 @@ Partial Public Class frmMain
                             ' The same track data goes to different controls depending on mode.
                             ' qCheck fills the Sm fields, and both vault modes fill the Am fields.
                             Select Case qCheckMode
-                                Case SettingOperations.qCheckModeEnum.qCheck
+                                Case SettingOperations.qCheckModeEnum.AuctionMode
                                     ' The old number is cleared first so a failed parse leaves the
                                     ' field blank rather than showing the previous card.
                                     Me.txtSmCCN.Clear()
@@ -76,14 +76,14 @@ Partial Public Class frmMain
                                     SetVendorPicture(ccType)
                                     GenericMonth_LeaveHandler(cboSmCcnExpMonth, cboSmCcnExpYear, lblSmError)
 
-                                Case SettingOperations.qCheckModeEnum.AMalgamatedQBidVault
+                                Case SettingOperations.qCheckModeEnum.CashRegisterMode
                                     Me.txtAmCCN.Clear()
                                     ProcessTrackDataPlacedInTextBox(mScannerString, Me.txtAmCCN, cboAmCcnExpMonth, cboAmCcnExpYear, txtAmCardFirstName, txtAmCardLastName)
                                     ccType = CreditCard.DetermineCreditCardType(txtAmCCN.Text)
                                     SetVendorPicture(ccType)
                                     Me.txtAmCCN.Focus()
                                     GenericMonth_LeaveHandler(cboAmCcnExpMonth, cboAmCcnExpYear, lblAmError)
-                                Case SettingOperations.qCheckModeEnum.BidVault
+                                Case SettingOperations.qCheckModeEnum.CashRegisterLiveMode
                                     Me.txtAmCCN.Clear()
                                     ProcessTrackDataPlacedInTextBox(mScannerString, Me.txtAmCCN, cboAmCcnExpMonth, cboAmCcnExpYear, txtAmCardFirstName, txtAmCardLastName)
                                     ccType = CreditCard.DetermineCreditCardType(txtAmCCN.Text)
@@ -182,15 +182,15 @@ Partial Public Class frmMain
             ' mode is overridden.
             mCommandLineMode = GetCommandMode()
 
-            If SettingOperations.LoadGeneralSettings = False Then
+            If DAL.SettingOperations.LoadGeneralSettings = False Then
                 MsgBox("Application Settings Could Not Be Loaded", MsgBoxStyle.Exclamation, "Settings Could Not Be Loaded")
                 Application.Exit()
             End If
-            Console.WriteLine(SettingOperations.Settings.ACCEPTED)
+            Console.WriteLine(DAL.SettingOperations.Settings.ACCEPTED)
             ' Both unattended modes force qCheck mode whatever is saved, so the Sm controls are
             ' the ones used.
             If mCommandLineMode = CommandLineModeEnum.GetAllQcheckID Or mCommandLineMode = CommandLineModeEnum.ProcessCharges Then
-                SettingOperations.Settings.qCheckMode = SettingOperations.qCheckModeEnum.qCheck
+                DAL.SettingOperations.Settings.qCheckMode = SettingOperations.qCheckModeEnum.AuctionMode
             End If
 
             ' SetupForm and the color block run after settings load because they read
@@ -203,7 +203,7 @@ Partial Public Class frmMain
 
             '********************************************************************************************************
             'apply colors to top nav menu
-            With SettingOperations.Settings
+            With DAL.SettingOperations.Settings
                 LabelSm1.BackColor = .BackgroundColor
                 LabelSm1.ForeColor = .HeaderColor
                 Me.BackColor = .BackgroundColor
@@ -249,9 +249,9 @@ Partial Public Class frmMain
         Dim PanelLeaveAlone As String = "pnlHeader,pnlNavLeft,pnlLeftBottom"
         Dim Color1 As String
         Dim Color2 As String
-        With SettingOperations.Settings
+        With DAL.SettingOperations.Settings
             Select Case mode
-                Case TemplateEnum.Color1
+                Case TemplateEnum.Template1
                     Color1 = "#00a0dc"
                     pnlHeader.BackColor = System.Drawing.ColorTranslator.FromHtml(Color1)
                     pnlNavLeft.BackColor = System.Drawing.ColorTranslator.FromHtml(Color1)
@@ -260,7 +260,7 @@ Partial Public Class frmMain
                     ' Every template uses InnerBackgroundColor for the inner panels. The templates
                     ' differ only in header color and whether the batch button shows.
                     Color2 = System.Drawing.ColorTranslator.ToHtml(.InnerBackgroundColor)
-                Case TemplateEnum.Color2
+                Case TemplateEnum.Template2
 
                     Color1 = System.Drawing.ColorTranslator.ToHtml(.BackgroundColor)
                     pnlHeader.BackColor = System.Drawing.ColorTranslator.FromHtml(Color1)
@@ -268,7 +268,7 @@ Partial Public Class frmMain
                     pnlLeftBottom.BackColor = System.Drawing.ColorTranslator.FromHtml(Color1)
                     btnOpenBatchScreen.Visible = True
                     Color2 = System.Drawing.ColorTranslator.ToHtml(.InnerBackgroundColor)
-                Case TemplateEnum.Color0
+                Case TemplateEnum.Template3
                     Color1 = "#00a0dc"
                     pnlHeader.BackColor = System.Drawing.ColorTranslator.FromHtml(Color1)
                     pnlNavLeft.BackColor = System.Drawing.ColorTranslator.FromHtml(Color1)

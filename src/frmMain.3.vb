@@ -20,7 +20,7 @@ Partial Public Class frmMain
         btnSmUseCardName.Visible = False
         With DAL.SettingOperations.Settings
             Select Case CType(.qCheckMode, qCheckModeEnum)
-                Case qCheckModeEnum.qCheckStandard
+                Case qCheckModeEnum.AuctionMode
                     SetTemplateMode(frmMain.TemplateEnum.Template1)
 
                     pnlqCheckAnytime.Visible = False
@@ -31,7 +31,7 @@ Partial Public Class frmMain
                     btnSmNoPaymentInformation.Parent = pnlSmStep2
                     btnSmNoPaymentInformation.BringToFront()
                     SmResetStandardMode()
-                Case qCheckModeEnum.qCheckAnytime
+                Case qCheckModeEnum.CashRegisterMode
                     SetTemplateMode(frmMain.TemplateEnum.Template2)
 
                     Application.DoEvents()
@@ -42,7 +42,7 @@ Partial Public Class frmMain
                     pnlqCheckAnytime.Dock = DockStyle.Fill
                     pnlqCheckAnytime.Visible = True
                     AmSetupMode()
-                Case qCheckModeEnum.qCheckAnytime_Iraq
+                Case qCheckModeEnum.CashRegisterLiveMode
                     SetTemplateMode(frmMain.TemplateEnum.Template3)
                     Application.DoEvents()
                     pnlIdStep2Header.Visible = False
@@ -76,10 +76,10 @@ Partial Public Class frmMain
             Application.DoEvents()
 
             Select Case CType(.qCheckMode, qCheckModeEnum)
-                Case qCheckModeEnum.qCheckAnytime
+                Case qCheckModeEnum.CashRegisterMode
                     txtAmCCN.Focus()
 
-                Case qCheckModeEnum.qCheckAnytime_Iraq
+                Case qCheckModeEnum.CashRegisterLiveMode
                     txtIdCCN.Focus()
             End Select
 

@@ -389,12 +389,12 @@ Partial Public Class frmMain
         ' Only these two modes set the button text. Any other mode leaves the previous text in
         ' place.
         Select Case DAL.SettingOperations.Settings.qCheckMode
-            Case SettingOperations.qCheckModeEnum.SearchAndStore
+            Case SettingOperations.qCheckModeEnum.CashRegisterMode
                 btnAmStorePaymentInfo.Text = "Store Payment Info"
                 lblAmButtonText.Visible = False
                 lblAmStep4.Text = "Step 4: To Store the Attendee’s Payment Click: Store Payment Info"
 
-            Case SettingOperations.qCheckModeEnum.SearchAndPay
+            Case SettingOperations.qCheckModeEnum.CashRegisterLiveMode
                 btnAmStorePaymentInfo.Text = "Process Charge"
                 lblAmButtonText.Visible = False
                 lblAmStep4.Text = "Step 4: To Process the Attendee’s Payment Info Click: Process Charge"

@@ -50,7 +50,7 @@ Partial Public Class frmMain
 
         '   'we get here if there is a command line parameter from the user so ALWAYS set the defaults from settings'
         '  * PROBLEM IS THAT THE USER CAN EDIT THIS BY MISTANKE
-        With SettingOperations.Settings
+        With DAL.SettingOperations.Settings
             txtIdClientCode.Text = .SmsClientCode
             txtIdPassword.Text = .SmsPw
         End With
@@ -59,7 +59,7 @@ Partial Public Class frmMain
 
         Select Case mCommandLineMode
 
-            Case CommandLineModeEnum.ID_BID_NO_PARAM
+            Case CommandLineModeEnum.GetCcnQcheckIdMode
 
                 pnlqCheckIdMode.Visible = True
                 pnlqCheckIdMode.Dock = DockStyle.Fill
@@ -85,7 +85,7 @@ Partial Public Class frmMain
                     txtIdCCN.Focus()
                 Next idx
 
-            Case CommandLineModeEnum.QC_ACC, CommandLineModeEnum.QC_ACC_PLUS_ID
+            Case CommandLineModeEnum.ProcessCharges, CommandLineModeEnum.GetAllQcheckID
 
                 'the qcheck account #
                 Dim qcheckId As String = ""
@@ -147,7 +147,7 @@ Partial Public Class frmMain
         txtAmCCN.PasswordChar = ""
         lblAmCcnType.Text = ""
 
-        mCurrentBidder = NewBidder()
+        mCurrentBidder = DAL.BidderOperations.NewBidder()
         mCurrentBidder("DBID") = Guid.Empty
 
         txtAmCCN.Focus()
@@ -175,13 +175,13 @@ Partial Public Class frmMain
             Dim pubKey As String = My.Settings.Item("PublicKey")
 
 
-            Dim qcheckMode As qCheckModeEnum = Settings.qCheckMode
+            Dim qcheckMode As SettingOperations.qCheckModeEnum = DAL.SettingOperations.Settings.qCheckMode
 
-            If qcheckMode = qCheckModeEnum.CashRegisterLiveMode Then
+            If qcheckMode = SettingOperations.qCheckModeEnum.CashRegisterLiveMode Then
 
 
                 'Cash Register Live Mode    Use sqlite db
-                With SettingOperations.Settings
+                With DAL.SettingOperations.Settings
                     ' Credentials are checked only in CashRegisterLiveMode, the only mode that
                     ' creates epn and uses it.
                     If .SmsClientCode = "" Or .SmsPw = "" Or .SmsServer = "" Then
@@ -200,7 +200,7 @@ Partial Public Class frmMain
 
             Dim dataRow As DataRow
 
-            mCurrentBidder = NoNulls(mCurrentBidder)
+            mCurrentBidder = DAL.BidderOperations.NoNulls(mCurrentBidder)
             ' dataRow and mCurrentBidder are the same row object, so every field set below is also
             ' seen by the charge step, which reads mCurrentBidder; setting dataRow to Nothing
             ' later only drops this second name.
@@ -277,7 +277,7 @@ Partial Public Class frmMain
             ' row keeps its stored Amount even if numAmAmount has changed.
             If dataRow("DBID").ToString = Guid.Empty.ToString Or dataRow("DBID").ToString = "" Then
                 dataRow("DBID") = Guid.NewGuid
-                dataRow("BidNum") = BidderOperations.GetNextBidNumber
+                dataRow("BidNum") = DAL.BidderOperations.GetNextBidNumber
                 dataRow("OrderNo") = 1
                 If dataRow("qCheckID") = "" Then dataRow("qCheckID") = ""
                 dataRow("Amount") = Me.numAmAmount.Value
@@ -353,7 +353,7 @@ Partial Public Class frmMain
 
             ' StandardMode only stores the entry; nothing is charged.
             Select Case qcheckMode
-                Case SettingOperations.qCheckModeEnum.StandardMode
+                Case SettingOperations.qCheckModeEnum.AuctionMode
 
                 Case SettingOperations.qCheckModeEnum.CashRegisterLiveMode
                     Try
@@ -437,7 +437,7 @@ Partial Public Class frmMain
             End Select
 
             Me.confirmationCharge()
-            BidderOperations.ExportCardList()
+            DAL.BidderOperations.ExportCardList()
 
 
             If Not ErrorCount = 0 Then

@@ -42,15 +42,15 @@ Partial Public Class frmMain
 
         ' When no bidder has this bid number, a new bidder is created and registered before its
         ' fields are filled.
-        mCurrentBidder = GetBidder(Convert.ToInt32(txtIdBidNo.Text))
+        mCurrentBidder = DAL.BidderOperations.GetBidder(Convert.ToInt32(txtIdBidNo.Text))
 
         If mCurrentBidder Is Nothing Then
-            mCurrentBidder = NewBidder()
+            mCurrentBidder = DAL.BidderOperations.NewBidder()
 
             RegisterAttendeeID()
         End If
 
-        Dim ePn As New cEpn(txtIdClientCode.Text.Trim, txtIdPassword.Text.Trim, SettingOperations.Settings.SmsServer)
+        Dim ePn As New cEpn(txtIdClientCode.Text.Trim, txtIdPassword.Text.Trim, DAL.SettingOperations.Settings.SmsServer)
 
         ccnCsv.LoadCSV(GetInstallPath() + "\qCheck.DB", True)
 
@@ -63,7 +63,7 @@ Partial Public Class frmMain
         pubkey = CStr(My.MySettings.Default.Item("PublicKey"))
 
         Dim qCheckMode As SettingOperations.qCheckModeEnum
-        qCheckMode = SettingOperations.Settings.qCheckMode
+        qCheckMode = DAL.SettingOperations.Settings.qCheckMode
 
         If txtIdCardFirstName.Text = "" Then txtIdCardFirstName.Text = " "
 
@@ -199,7 +199,7 @@ Partial Public Class frmMain
             ' next bid number, OrderNo 1, Limit 0 and an empty Result.
             If .Item("DBID").ToString() = Guid.Empty.ToString() Then
                 .Item("DBID") = System.Guid.NewGuid()
-                .Item("BidNum") = GetNextBidNumber()
+                .Item("BidNum") = DAL.BidderOperations.GetNextBidNumber()
                 .Item("OrderNo") = 1
                 .Item("Limit") = 0
                 .Item("Result") = ""
@@ -207,10 +207,10 @@ Partial Public Class frmMain
         End With
 
         ' This writes all registered bidders to the DB.
-        ExportCardList()
+        DAL.BidderOperations.ExportCardList()
 
         ' Resets text boxes on screen.
-        IdModeReset(txtIdClientCode.Text, txtIdPassword.Text, SettingOperations.Settings.SmsServer)
+        IdModeReset(txtIdClientCode.Text, txtIdPassword.Text, DAL.SettingOperations.Settings.SmsServer)
 
         Application.Exit()
     End Sub
@@ -253,7 +253,7 @@ Partial Public Class frmMain
         txtIdCCN.PasswordChar = Nothing
         ClearControls(pnlqCheckIdMode)
         ' After a reset the form offers the next free bid number.
-        txtIdBidNo.Text = GetNextBidNumber()
+        txtIdBidNo.Text = DAL.BidderOperations.GetNextBidNumber()
         txtAmCCN.Focus()
     End Sub
 
@@ -298,7 +298,7 @@ Partial Public Class frmMain
         End If
 
         ' Verify ccn is an accepted type.
-        If (CardOperations.CreditCardAccepted(ccnType) = False) Then
+        If (DAL.CardOperations.CreditCardAccepted(ccnType) = False) Then
             MsgBox("Credit Card Type: " + ccnType + " Is Not An Accepted Card", MsgBoxStyle.Information, "Invalid Credit Card Type")
             txtIdCCN.Focus()
             Return False
@@ -615,7 +615,7 @@ Partial Public Class frmMain
         ' Formatting is skipped while a scan is in progress so the swiped text is not reformatted
         ' part-way through.
         If Not mbScanning Then
-            Dim qCheckMode As String = SettingOperations.Settings.qCheckMode
+            Dim qCheckMode As String = DAL.SettingOperations.Settings.qCheckMode
             Dim ccType As String = ""
 
             Try

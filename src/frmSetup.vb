@@ -260,11 +260,11 @@ Public Class frmSetup
     ''' </summary>
     Private Sub frmSetup_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Select Case DAL.SettingOperations.Settings.qCheckMode
-            Case SettingOperations.qCheckModeEnum.Audit
-            Case SettingOperations.qCheckModeEnum.Live
+            Case SettingOperations.qCheckModeEnum.AuctionMode
+            Case SettingOperations.qCheckModeEnum.CashRegisterMode
                 frmMain.txtAmCCN.Focus()
                 frmMain.btnAmStartOver.PerformClick()
-            Case SettingOperations.qCheckModeEnum.SingleMan
+            Case SettingOperations.qCheckModeEnum.CashRegisterLiveMode
                 frmMain.txtIdCCN.Focus()
                 frmMain.btnAmStartOver.PerformClick()
         End Select
@@ -300,11 +300,11 @@ Public Class frmSetup
                 Me.numAutoBidNumber.Value = DAL.BidderOperations.GetNextBidNumber()
 
                 Select Case .qCheckMode
-                    Case SettingOperations.qCheckModeEnum.Audit
+                    Case SettingOperations.qCheckModeEnum.AuctionMode
                         rbAuctionMode.Checked = True
-                    Case SettingOperations.qCheckModeEnum.Live
+                    Case SettingOperations.qCheckModeEnum.CashRegisterMode
                         rbCashRegisterMode.Checked = True
-                    Case SettingOperations.qCheckModeEnum.SingleMan
+                    Case SettingOperations.qCheckModeEnum.CashRegisterLiveMode
                         rbCashRegisterLiveMode.Checked = True
                 End Select
                 chkMainScreenMaximized.Checked = (.MainScreenMaximized)

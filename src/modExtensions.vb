@@ -10,7 +10,7 @@ Imports qCheck.modExtensions
 Module modExtensions
 
     ''Intellisense functions
-    Public Sub Load(cb As System.Windows.Forms.ComboBox, TypeData As LoadComboEnum)
+    <System.Runtime.CompilerServices.Extension()> Public Sub Load(cb As System.Windows.Forms.ComboBox, TypeData As LoadComboEnum)
         ''Description: This extension allows us to populate State, country, number of months, expiration years, based on 
         ''            TypeData. Just stuff it in a switch and you are good to go. 
 

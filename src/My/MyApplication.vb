@@ -42,9 +42,9 @@ Namespace My
 
         Public Function GetDirFromPath(ByVal path As String) As String
             Try
-                ' Keeps the trailing backslash, so "C:\app\qCheck.exe" gives "C:\app\". A path
-                ' with no backslash gives "", and a null path is caught and also gives "".
-                Return path.Substring(0, path.LastIndexOf("\") + 1)
+                ' Keeps the trailing "\" or "/", so "C:\app\qCheck.exe" gives "C:\app\". A path
+                ' with neither gives "", and a null path is caught and also gives "".
+                Return path.Substring(0, path.LastIndexOfAny("\/".ToCharArray()) + 1)
             Catch ex As Exception
                 Return ""
             End Try
