@@ -98,7 +98,7 @@ Public Class BidderOperations
     Function GetNextBidNumber() As Integer
         Dim MyCSV As New CSVData
         MyCSV.LoadCSV(GetInstallPath() & "\qCheck.DB", True)
-        Dim bdr As DataRow = (From b In MyCSV.CSVDataSet.Tables(0) Order By b.Item("BidNum") Descending).FirstOrDefault()
+        Dim bdr As DataRow = (From b In MyCSV.CSVDataSet.Tables(0) Order By Val(b.Item("BidNum")) Descending).FirstOrDefault()
         Dim x As Integer = 0
         ' An empty table starts numbering at 1.
         If bdr Is Nothing Then

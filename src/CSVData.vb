@@ -306,10 +306,10 @@ Public Class CSVData
         Dim colName As DataColumn
 
         Try
-            ' Column 1 holds strings, so Max compares them as text and CInt converts the winner.
+            ' Column 1 holds strings, so each is read as a number before Max, and "10" beats "9".
             ' For example, a greatest value of "41" sets AutoBidNumber to 42, and an empty table
             ' gives 1. Any exception here is swallowed, so the file is still written.
-            nextBid = CInt(dsCSV.Tables(0).AsEnumerable().Select(Function(row) row(1)).Max())
+            nextBid = CInt(dsCSV.Tables(0).AsEnumerable().Select(Function(row) Val(row(1))).DefaultIfEmpty().Max())
             nextBid += 1
             With DAL.SettingOperations.Settings
                 .AutoBidNumber = nextBid

@@ -66,6 +66,8 @@ Partial Public Class frmMain
             ' box are hidden.
             If .MainScreenNextBidder Then
                 txtmainNextBidder.Text = .AutoBidNumber
+                Me.lblMainNextBidder.Visible = True
+                txtmainNextBidder.Visible = True
             Else
                 Me.lblMainNextBidder.Visible = False
                 txtmainNextBidder.Visible = False
@@ -415,7 +417,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub txtAmPhone_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAmPhone_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAmPhone.Leave
         phoneValidation(txtAmPhone, LabelAm7)
     End Sub
 
@@ -478,20 +480,19 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Returns False when the first day of the month after the given month is later than now, and
-    ''' True otherwise. For example, month 5 and year 2031 give 1 June 2031. The year is used
-    ''' exactly as entered, so 31 means year 31, not 2031. A month outside 1–12 makes the Date
-    ''' constructor throw.
+    ''' Returns True when the first day of the month after the given month is later than now, and
+    ''' False otherwise. For example, month 5 and year 2031 give 1 June 2031. A two-digit year is
+    ''' taken as 20yy, so 31 means 2031. A month outside 1–12 makes the Date constructor throw.
     ''' </summary>
     Private Function ValidateCCMonthAndYearNotInFuture(ByVal month As Integer, ByVal year As Integer) As Boolean
         If month = 10 And year = 10 Then Return True 'special code for night of the event
 
         Dim dApparentExpDate As Date
-        dApparentExpDate = DateAdd(DateInterval.Month, 1, New Date(year, month, 1))
+        dApparentExpDate = DateAdd(DateInterval.Month, 1, New Date(If(year < 100, 2000 + year, year), month, 1))
         If DateTime.Compare(dApparentExpDate, DateTime.Now) > 0 Then
-            Return False
+            Return True
         End If
-        Return True
+        Return False
     End Function
 
     Private Sub btnSmRegisterAttendee_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSmRegisterAttendee.Click

@@ -461,7 +461,7 @@ Partial Public Class frmMain
         txtAmCCN.PasswordChar = ""
     End Sub
 
-    Private Sub btnAmStartOver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAmStartOver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAmStartOver.Click
         ' With every listed field blank the screen is reset without asking. Phone and amount are
         ' not part of this check.
         If txtAmCCN.Text = "" And cboAmCcnExpMonth.Text = "" And cboAmCcnExpYear.Text = "" And txtAmCardFirstName.Text = "" And txtAmCardLastName.Text = "" And txtAmEmail.Text = "" And txtAmAddress1.Text = "" And txtAmAddress2.Text = "" And txtAmCity.Text = "" And txtAmZip.Text = "" Then
@@ -509,7 +509,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub numAmAmount_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub numAmAmount_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles numAmAmount.Enter
         ' The length is joined as text with "3", not added. A value of 12.5 gives "4" & "3", so 43
         ' characters from the start are selected.
         numAmAmount.Select(0, CStr(CStr(numAmAmount.Value.ToString.Length) & CStr(3)))

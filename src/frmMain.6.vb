@@ -434,7 +434,7 @@ Partial Public Class frmMain
             End If
         End If
     End Sub
-    Private Sub cboAmCcnExpYear_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboAmCcnExpYear_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboAmCcnExpYear.KeyPress
         Dim strValidChars As String
         strValidChars = "0123456789-: "
         If e.KeyChar <> ChrW(Keys.Back) Then
@@ -443,7 +443,7 @@ Partial Public Class frmMain
             End If
         End If
     End Sub
-    Private Sub cboAmCcnExpMonth_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboAmCcnExpMonth_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboAmCcnExpMonth.KeyPress
         Dim strValidChars As String
         strValidChars = "0123456789-: "
         If e.KeyChar <> ChrW(Keys.Back) Then
@@ -586,7 +586,7 @@ Partial Public Class frmMain
         validateState(cboSmStates)
 
     End Sub
-    Private Sub cboAmStates_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboAmStates_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAmStates.TextUpdate
         validateState(cboAmStates)
 
     End Sub

@@ -1,0 +1,67 @@
+Imports System.Text.RegularExpressions
+Imports qCheck
+
+''' <summary>
+''' Lays out the program's files beside the exe as a fresh install has them, and starts the main
+''' window the way the program does.
+''' </summary>
+Public Module TestProgram
+
+    Public ReadOnly InstallPath As String = DAL.GetInstallPath()
+
+    ''' <summary>
+    ''' The shipped qCheck.ini with the given mode and "Key=value" lines, an empty qCheck.DB, and
+    ''' the operation objects made anew so nothing is remembered from another test.
+    ''' </summary>
+    Public Sub Fresh(ByVal mode As Integer, ParamArray settings() As String)
+        Dim ini As String = Text.Encoding.UTF8.GetString(Global.qCheck.My.Resources.qCheck1)
+        For Each setting In settings.Concat({"qCheckMode=" & mode})
+            Dim key As String = setting.Split("="c)(0)
+            ini = Regex.Replace(ini, "(?m)^" & key & "=.*$", setting)
+        Next
+        File.WriteAllText(InstallPath & "qCheck.ini", ini)
+        File.WriteAllBytes(InstallPath & "qCheck.DB", Global.qCheck.My.Resources.qCheck2)
+        DAL.SettingOperations = Nothing
+        DAL.BidderOperations = Nothing
+        DAL.CardOperations = Nothing
+    End Sub
+
+    Public Function StartMain() As frmMain
+        Dim main As New frmMain()
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    Public Function Bidders() As List(Of DataRow)
+        Return DAL.BidderOperations.GetBidders()
+    End Function
+
+    ''' <summary>
+    ''' Enters a bid number and registers it with a card, as in job 2; with no bid number, the
+    ''' bidder already on screen.
+    ''' </summary>
+    Public Sub Register(ByVal main As frmMain, ByVal bidNo As String, ByVal card As String, ByVal month As String, ByVal year As String)
+        If bidNo <> "" Then
+            main.txtSmBidNo.Text = bidNo
+            main.btnSmEnterBid.PerformClick()
+        End If
+        main.txtSmFirstName.Text = "JOHN"
+        main.txtSmLastName.Text = "DOE"
+        main.txtSmCCN.Text = card
+        main.cboSmCcnExpMonth.Text = month
+        main.cboSmCcnExpYear.Text = year
+        main.txtSmCcnFirstName.Text = "JOHN"
+        main.txtSmCcnLastName.Text = "DOE"
+        main.btnSmRegisterAttendee.PerformClick()
+    End Sub
+
+    ''' <summary>Types the characters into the window, as a card reader does.</summary>
+    Public Sub TypeInto(ByVal form As Form, ByVal text As String)
+        Dim onKeyPress = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each c As Char In text
+            onKeyPress.Invoke(form, {New KeyPressEventArgs(c)})
+        Next
+    End Sub
+
+End Module
