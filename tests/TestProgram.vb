@@ -33,6 +33,9 @@ Public Module TestProgram
         Return main
     End Function
 
+    ''' <summary>The card list the program exports for this user.</summary>
+    Public ReadOnly CardList As String = Path.Combine(Application.StartupPath, "qCheckCardList-" & New ApplicationServices.User().Name.Replace("\", "-") & ".csv")
+
     Public Function Bidders() As List(Of DataRow)
         Return DAL.BidderOperations.GetBidders()
     End Function
