@@ -405,13 +405,6 @@ Public Class frmBatchProcessing
                     MsgBox("There are no records to be charged.", MsgBoxStyle.Information, "No Records To Process")
                 End If
                 Exit Try
-            Else
-                ' In command-line mode the method leaves here when rows are due, so an unattended
-                ' ProcessCharges run writes the edits and exports the card list but never charges
-                ' anyone.
-                If mCommandLineMode <> frmMain.CommandLineModeEnum.None Then
-                    Exit Try
-                End If
             End If
 
             Dim epn As New cEpn(txtBatchScreenClientCode.Text.Trim, txtBatchScreenPassword.Text.Trim, DAL.SettingOperations.Settings.SmsServer)

@@ -400,7 +400,7 @@ Partial Public Class frmMain
                     ' 31, unless the message is the ACH setup one. In that case Result and
                     ' ErrorMessage go to slots 12 and 31 unchanged.
                     If mCurrentBidder("Result") <> "SUCCESS" And mCurrentBidder("ErrorMessage") <> "ACH Account may not be setup" Then
-                        Data(31) = mCurrentBidder("Result")
+                        Data(31) = mCurrentBidder("ErrorMessage")
                         Data(12) = "DECLINED"
                     Else
                         Data(12) = mCurrentBidder("Result")

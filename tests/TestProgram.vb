@@ -26,6 +26,22 @@ Public Module TestProgram
         DAL.CardOperations = Nothing
     End Sub
 
+    ''' <summary>The settings that point the program at the gateway stand-in.</summary>
+    Public ReadOnly GatewaySettings() As String = {"SmsClientCode=demo", "SmsPw=secret", "SmsServer=http://127.0.0.1:8401/"}
+    Private gatewayStarted As Boolean
+
+    ''' <summary>
+    ''' Starts the gateway stand-in on 127.0.0.1:8401 once for the test run, taking demo / secret
+    ''' and charges up to 500.
+    ''' </summary>
+    Public Sub StartGateway()
+        If gatewayStarted Then Return
+        gatewayStarted = True
+        Dim serve As New Threading.Thread(Sub() Gateway.Gateway.Main({"8401", "demo", "secret", "500"})) With {.IsBackground = True}
+        serve.Start()
+        Threading.Thread.Sleep(500)
+    End Sub
+
     Public Function StartMain() As frmMain
         Dim main As New frmMain()
         main.Show()

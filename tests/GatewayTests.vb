@@ -1,0 +1,133 @@
+Imports qCheck
+
+''' <summary>Jobs 8, 13 and 15: the jobs that store cards in the gateway's vault and charge them.</summary>
+Public Class GatewayTests
+
+    Public Sub New()
+        StartGateway()
+    End Sub
+
+    Private Shared Function Row(ByVal bidNo As String) As DataRow
+        Return Bidders().Single(Function(b) b("BidNum").ToString() = bidNo)
+    End Function
+
+    Private Shared Sub SetAmount(ByVal bidNo As String, ByVal amount As String, Optional ByVal limit As String = "0")
+        Dim bidder = Row(bidNo)
+        bidder("Amount") = amount
+        bidder("Limit") = limit
+        Call New CSVData().UpdateCSV(bidder)
+    End Sub
+
+    <Fact>
+    Public Sub ChargeAtOnceInCashRegisterLiveMode()
+        Fresh(3, GatewaySettings)
+        Using main = StartMain()
+            For Each payment In {(25D, "Payment Has Been Processed Successfully"), (900D, "Payment Has Been Declined ")}
+                main.txtAmCCN.Text = "4111111111111111"
+                main.cboAmCcnExpMonth.Text = "12"
+                main.cboAmCcnExpYear.Text = "30"
+                main.txtAmCardLastName.Text = "DOE"
+                main.numAmAmount.Value = payment.Item1
+                Assert.Equal(payment.Item2, Dialogs.Answer(Sub() main.btnAmStorePaymentInfo.PerformClick()).First())
+            Next
+        End Using
+        Dim paid = Bidders().Single(Function(b) b("Result").ToString() = "SUCCESS")
+        Assert.True(IsNumeric(paid("qCheckID")))
+        Dim declined = Bidders().Single(Function(b) b("Result").ToString() = "DECLINED")
+        Assert.Equal("200-DECLINE", declined("ErrorMessage"))
+    End Sub
+
+    <Fact>
+    Public Sub BatchScreenCreatesIdsAndCharges()
+        Fresh(1, GatewaySettings)
+        Using main = StartMain()
+            Register(main, "101", "4111111111111111", "12", "30")
+            Register(main, "102", "4111111111111112", "01", "29")
+        End Using
+        Dim said As List(Of String)
+        Using batch As New frmBatchProcessing(frmMain.CommandLineModeEnum.None, "", "")
+            batch.Show()
+            Assert.Equal(2, batch.grd.Rows.Count)
+            said = Dialogs.Answer(Sub() batch.btnCreateQCheckID.PerformClick())
+            Assert.Contains("Payment Information for 1 bidders could not be uploaded.", said.Single())
+            Assert.Equal({"Created", "Error"}, {Row("101")("Result"), Row("102")("Result")})
+
+            batch.grd.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(1).Value.ToString() = "101").Cells(12).Value = 40D
+            said = Dialogs.Answer(Sub() batch.btnProcessPayments.PerformClick())
+            Assert.Equal("1 transaction was Successfully charged." & vbCrLf & vbCrLf & "Total Charges Processed: $40", said.Last())
+        End Using
+        Assert.Equal("SUCCESS", Row("101")("Result"))
+        Assert.StartsWith("Trans Id =", Row("101")("ErrorMessage").ToString())
+        Assert.Equal("4111111111111111", New RsaEncryption().Decrypt(Row("101")("CCN"), Global.qCheck.My.Settings.PrivateKey))
+    End Sub
+
+    <Fact>
+    Public Sub AmountsAboveTheLimitStopTheBatch()
+        Fresh(1, GatewaySettings)
+        Using main = StartMain()
+            Register(main, "101", "4111111111111111", "12", "30")
+        End Using
+        SetAmount("101", "40", "20")
+        Using batch As New frmBatchProcessing(frmMain.CommandLineModeEnum.None, "", "")
+            batch.Show()
+            Assert.Equal("Amount Greater Than Limit Amount." & vbCrLf & vbCrLf & "Bidder Number 101", Dialogs.Answer(Sub() batch.btnProcessPayments.PerformClick()).Single())
+            Assert.Equal("Amount Greater Than Limit Amount.", Dialogs.Answer(Sub() batch.btnCreateQCheckID.PerformClick()).Single())
+        End Using
+        Assert.Equal({"", ""}, {Row("101")("qCheckID"), Row("101")("Result")})
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineGetsIdsAndChargesUnattended()
+        Fresh(1, GatewaySettings)
+        Using main = StartMain()
+            main.pnlqCheckIdMode.Visible = True
+            main.pnlqCheckIdMode.BringToFront()
+            main.txtIdBidNo.Text = "201"
+            main.txtIdFirstName.Text = "ANN"
+            main.txtIdLastName.Text = "LEE"
+            main.txtIdClientCode.Text = "demo"
+            main.txtIdPassword.Text = "secret"
+            main.txtIdCCN.Text = "4111111111111111"
+            main.cboIdCcnExpMonth.Text = "12"
+            main.cboIdCcnExpYear.Text = "30"
+            main.txtIdCardLastName.Text = "LEE"
+            Assert.StartsWith("qCheckID Created Successfully.", Dialogs.Answer(Sub() main.btnIdGetqCheckID.PerformClick()).Single())
+        End Using
+        Assert.True(IsNumeric(Row("201")("qCheckID")))
+        Assert.Equal("4111111111111111", New RsaEncryption().Decrypt(Row("201")("CCN"), Global.qCheck.My.Settings.PrivateKey))
+
+        Using main = StartMain()
+            Register(main, "202", "5555555555554444", "11", "29")
+        End Using
+        Dialogs.Answer(Sub() Call New frmBatchProcessing(frmMain.CommandLineModeEnum.GetAllQcheckID).Show())
+        Assert.Equal({"Created", ""}, {Row("202")("Result"), Row("201")("Result")})
+
+        SetAmount("201", "15")
+        SetAmount("202", "30")
+        Dim said = Dialogs.Answer(Sub() Call New frmBatchProcessing(frmMain.CommandLineModeEnum.ProcessCharges).Show())
+        Assert.Equal("2 transactions were Successfully charged." & vbCrLf & vbCrLf & "Total Charges Processed: $45", said.Single())
+        Assert.Equal({"SUCCESS", "SUCCESS"}, {Row("201")("Result"), Row("202")("Result")})
+    End Sub
+
+    <Fact>
+    Public Sub GatewayAnswersAreReadAsTheyCome()
+        Dim epn As New cEpn("demo", "secret", "http://127.0.0.1:8401/")
+        Assert.True(epn.IsSuccessful("response=1&response_code=100&transactionid=7".Split("&"c)))
+        Assert.False(epn.IsSuccessful("response=2&response_code=200".Split("&"c)))
+        Assert.Equal("7", epn.GetTransactionCode("response=1&response_code=100&transactionid=7".Split("&"c)))
+        Assert.Equal("300-Invalid Customer Vault Id", epn.ChargeBidderByQcheckID("999", 10))
+        Assert.Equal("300-Authentication Failed", New cEpn("demo", "wrong", "http://127.0.0.1:8401/").ChargeBidderByQcheckID("999", 10))
+
+        Fresh(1)
+        Dim bidder = DAL.BidderOperations.NewBidder()
+        bidder("ExpDate") = "12/30"
+        bidder("CCN") = "4111111111111112"
+        Assert.Equal("Error", epn.GetQcheckID(bidder))
+        bidder("CCN") = "4111111111111111"
+        Assert.True(IsNumeric(epn.GetQcheckID(bidder)))
+        Assert.Equal("Error", New cEpn("demo", "secret", "http://127.0.0.1:8409/").ChargeBidderByQcheckID("1", 10))
+        Dim said = Dialogs.Answer(Sub() Assert.Equal("Error", New cEpn("demo", "secret", "http://127.0.0.1:8409/").GetQcheckID(bidder)))
+        Assert.Equal({"A network failure occoured with trying to process your request. Please check your internet connection and try again."}, said)
+    End Sub
+
+End Class
