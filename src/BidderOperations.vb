@@ -751,11 +751,10 @@ Again:
             pbfrm = New frmProgress(bdrsnew.Count)
             pbfrm.Show(frm)
 
-            ' Starts at 1, so the first row of the other database is never merged, and the figure
-            ' reported below is Count - 1.
-            For offset = 1 To bdrsnew.Count - 1
+            ' The header line is not a row (LoadCSV took it), so the first row is merged too.
+            For offset = 0 To bdrsnew.Count - 1
 
-                pbfrm.UpdateProgress(offset - 1, "Merging Bidder " & offset.ToString() & " of " & CStr(bdrsnew.Count - 1))
+                pbfrm.UpdateProgress(offset, "Merging Bidder " & (offset + 1).ToString() & " of " & CStr(bdrsnew.Count))
                 '' cycle through bidders and check if any of them already exist.
                 Dim bdr As DataRow = bdrsnew(offset)
                 ' An existing row matches on columns 1, 26 and 27. GetBidders reloads the file on
@@ -839,7 +838,7 @@ Again:
 
 
             ' The figure counts every source row examined, including ones that already existed.
-            Return CStr(bdrsnew.Count - 1) & " Bidders Imported/Merged"
+            Return CStr(bdrsnew.Count) & " Bidders Imported/Merged"
         Catch ex As Exception
             log(ex.Message.ToString())
             Return ex.Message

@@ -66,7 +66,7 @@ Public Class frmSetup
                 .ProxyAddress = txtProxyAddress.Text.Trim()
                 .ProxyUserName = txtProxyUserName.Text.Trim()
                 .ProxyPw = txtProxyPw.Text.Trim()
-                Int32.TryParse(.ProxyPort, txtProxyPort.Text)
+                Int32.TryParse(txtProxyPort.Text, .ProxyPort)
                 .AutoBidNumber = Convert.ToInt32(Me.numAutoBidNumber.Value)
                 ' The numbers 1, 2 and 3 must stay in step with the qCheckModeEnum cases that
                 ' frmSetup_Load maps back to these radio buttons. With no button checked,
@@ -538,7 +538,7 @@ Public Class frmSetup
                 .ProxyAddress = txtProxyAddress.Text.Trim()
                 .ProxyUserName = txtProxyUserName.Text.Trim()
                 .ProxyPw = txtProxyPw.Text.Trim()
-                Int32.TryParse(.ProxyPort, txtProxyPort.Text)
+                Int32.TryParse(txtProxyPort.Text, .ProxyPort)
                 .AutoBidNumber = Convert.ToInt32(Me.numAutoBidNumber.Value)
                 If rbAuctionMode.Checked Then
                     .qCheckMode = 1

@@ -6,8 +6,8 @@ Public Class RegistrationTests
     <Fact>
     Public Sub RegisterABidderWithACard()
         Fresh(1)
-        File.Delete(CardList)
         Using main = StartMain()
+            File.Delete(CardList())
             main.txtSmBidNo.Text = "101"
             main.btnSmEnterBid.PerformClick()
             Assert.True(main.lblNewBidder.Visible)
@@ -16,7 +16,7 @@ Public Class RegistrationTests
         Dim row = Bidders().Single()
         Assert.Equal({"101", "1", "QC", "VISA", "1111", "12/30"}, {row("BidNum"), row("OrderNo"), row("Status"), row("CardType"), row("Last4"), row("ExpDate")})
         Assert.Equal("4111111111111111", New RsaEncryption().Decrypt(row("CCN"), Global.qCheck.My.Settings.PrivateKey))
-        Assert.Contains("101,1,JOHN,DOE,,VISA,1111,12/30", File.ReadAllText(CardList))
+        Assert.Contains("101,1,JOHN,DOE,,VISA,1111,12/30", File.ReadAllText(CardList()))
     End Sub
 
     <Fact>

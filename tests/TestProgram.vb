@@ -11,7 +11,7 @@ Public Module TestProgram
 
     ''' <summary>
     ''' The shipped qCheck.ini with the given mode and "Key=value" lines, an empty qCheck.DB, and
-    ''' the operation objects made anew so nothing is remembered from another test.
+    ''' the operation objects made anew and the settings loaded, as the program's start does.
     ''' </summary>
     Public Sub Fresh(ByVal mode As Integer, ParamArray settings() As String)
         Dim ini As String = Text.Encoding.UTF8.GetString(Global.qCheck.My.Resources.qCheck1)
@@ -24,6 +24,7 @@ Public Module TestProgram
         DAL.SettingOperations = Nothing
         DAL.BidderOperations = Nothing
         DAL.CardOperations = Nothing
+        DAL.SettingOperations.LoadGeneralSettings()
     End Sub
 
     ''' <summary>The settings that point the program at the gateway stand-in.</summary>
@@ -50,7 +51,9 @@ Public Module TestProgram
     End Function
 
     ''' <summary>The card list the program exports for this user.</summary>
-    Public ReadOnly CardList As String = Path.Combine(Application.StartupPath, "qCheckCardList-" & New ApplicationServices.User().Name.Replace("\", "-") & ".csv")
+    Public Function CardList() As String
+        Return Path.Combine(Application.StartupPath, "qCheckCardList-" & New ApplicationServices.User().Name.Replace("\", "-") & ".csv")
+    End Function
 
     Public Function Bidders() As List(Of DataRow)
         Return DAL.BidderOperations.GetBidders()
