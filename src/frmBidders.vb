@@ -32,6 +32,7 @@ Public Class frmBidders
             btnDelete.Visible = True
             txtqCheckID.Visible = True
             txtChangeBidNo.Visible = True
+            btnCheckout.Visible = True
         End If
     End Sub
 
@@ -236,7 +237,7 @@ Public Class frmBidders
                 Else
                     Dim currentBidder As DataRow = (From p In mBidders
                                                                Where p("BidNum") = newbidnum
-                                                               Select p).SingleOrDefault
+                                                               Select p).FirstOrDefault
                     If Not currentBidder Is Nothing Then
                         MsgBox("Bid # " & newbidnum & " is used already. Please change to another #.", , "Bid Number In Use")
                         Exit Sub
@@ -364,7 +365,7 @@ Public Class frmBidders
         ' Builds the checkout list with the current bidder first. After that comes the first row
         ' of every other bid number that has more than one row. For example, two rows for bid 5
         ' add one row, and a single row for bid 7 adds none.
-        Dim allBidders As List(Of DataRow) = (From p In DAL.BidderOperations.GetBidders Where p.Item("BidNum") <> mCurrentBidder.Item("BidNum") Order By p.Item("BidNum"), p.Item("Order")).ToList()
+        Dim allBidders As List(Of DataRow) = (From p In DAL.BidderOperations.GetBidders Where p.Item("BidNum") <> mCurrentBidder.Item("BidNum") Order By p.Item("BidNum"), p.Item("OrderNo")).ToList()
         Dim oppCard As New List(Of DataRow)()
         Dim last As String
         For index As Integer = 0 To allBidders.Count - 1

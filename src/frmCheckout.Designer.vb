@@ -187,7 +187,7 @@ Partial Class frmCheckout
         '
         'colType
         '
-        Me.colType.DataPropertyName = "Type"
+        Me.colType.DataPropertyName = "CardType"
         Me.colType.HeaderText = "Type"
         Me.colType.Name = "colType"
         Me.colType.ReadOnly = True
@@ -195,7 +195,7 @@ Partial Class frmCheckout
         '
         'colLast4
         '
-        Me.colLast4.DataPropertyName = "CcnLast4"
+        Me.colLast4.DataPropertyName = "Last4"
         Me.colLast4.HeaderText = "Last4"
         Me.colLast4.Name = "colLast4"
         Me.colLast4.ReadOnly = True
@@ -203,7 +203,7 @@ Partial Class frmCheckout
         '
         'colExpireDate
         '
-        Me.colExpireDate.DataPropertyName = "CcnExpireDate"
+        Me.colExpireDate.DataPropertyName = "ExpDate"
         Me.colExpireDate.HeaderText = "Expire"
         Me.colExpireDate.Name = "colExpireDate"
         Me.colExpireDate.ReadOnly = True
@@ -219,7 +219,7 @@ Partial Class frmCheckout
         '
         'colAcctNo
         '
-        Me.colAcctNo.DataPropertyName = "CheckAccountLast4"
+        Me.colAcctNo.DataPropertyName = "AccountNumberLast4"
         Me.colAcctNo.HeaderText = "Acct#"
         Me.colAcctNo.Name = "colAcctNo"
         Me.colAcctNo.ReadOnly = True
@@ -235,7 +235,7 @@ Partial Class frmCheckout
         '
         'colLimit
         '
-        Me.colLimit.DataPropertyName = "LimitAmount"
+        Me.colLimit.DataPropertyName = "Limit"
         DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.colLimit.DefaultCellStyle = DataGridViewCellStyle1
         Me.colLimit.HeaderText = "Limit"

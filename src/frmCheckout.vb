@@ -13,9 +13,10 @@ Public Class frmCheckout
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        mBidders = bidders
         cboBidder.DisplayMember = "BidNum"
         cboBidder.ValueMember = "BidNum"
-        cboBidder.DataSource = bidders
+        cboBidder.DataSource = bidders.CopyToDataTable()
     End Sub
 
     Private Sub frmCheckout_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -89,19 +90,19 @@ Public Class frmCheckout
         Dim foundBidder As DataRow
         Dim dbid As String
 
-        ' Rows are checked in grid order, and the first amount above its limit stops the update
-        ' with that row scrolled into view and selected.
+        ' Rows are checked in grid order, and the first amount above its limit (0 is no limit, as
+        ' elsewhere) stops the update with that row scrolled into view and selected.
         For i As Integer = 0 To grd.Rows.Count - 1
             ' Cells(0) is the hidden DBID column; users reordering columns changes only display
             ' order, not this index.
             dbid = grd.Rows(i).Cells(0).Value.ToString()
 
             foundBidder = (From bidder In mBidders _
-                   Where CType(bidder.Item("DBID"), Guid) = New Guid(dbid) _
+                   Where New Guid(bidder.Item("DBID").ToString()) = New Guid(dbid) _
                    Select bidder).FirstOrDefault()
 
             If (Not foundBidder Is Nothing) Then
-                If (foundBidder.Item("Amount") > foundBidder.Item("Limit")) Then
+                If (Val(foundBidder.Item("Amount")) > Val(foundBidder.Item("Limit")) And Val(foundBidder.Item("Limit")) <> 0) Then
                     MsgBox("Amount greater than Limit Amount", MsgBoxStyle.Exclamation, "Amount Greater Than Limit")
                     grd.FirstDisplayedScrollingRowIndex = i
                     grd.Rows(i).Selected = True 'set the row.

@@ -59,6 +59,25 @@ Public Module TestProgram
         Return DAL.BidderOperations.GetBidders()
     End Function
 
+    ''' <summary>Adds a row to qCheck.DB in the file's 32 columns, as the program stores one.</summary>
+    Public Sub AddBidder(ByVal bidNo As String, ByVal orderNo As String, ByVal lastName As String, Optional ByVal limit As String = "0", Optional ByVal amount As String = "0", Optional ByVal result As String = "", Optional ByVal errorMessage As String = "", Optional ByVal cardType As String = "VISA")
+        Dim csv As New CSVData
+        csv.LoadCSV(InstallPath & "qCheck.DB", True)
+        Dim values() As Object = Enumerable.Repeat(Of Object)("", 32).ToArray()
+        values(0) = Guid.NewGuid().ToString()
+        values(1) = bidNo
+        values(2) = orderNo
+        values(4) = lastName
+        values(6) = cardType
+        values(9) = limit
+        values(10) = "QC"
+        values(11) = amount
+        values(12) = result
+        values(31) = errorMessage
+        csv.CSVDataSet.Tables(0).Rows.Add(values)
+        csv.SaveAsCSV(InstallPath & "qCheck.DB")
+    End Sub
+
     ''' <summary>
     ''' Enters a bid number and registers it with a card, as in job 2; with no bid number, the
     ''' bidder already on screen.
