@@ -8,7 +8,7 @@ Namespace Microsoft.Reporting.WinForms
 
         Public ReadOnly Property LocalReport As New LocalReport
         Public ReadOnly Title As New Label With {.Dock = DockStyle.Top, .Height = 24}
-        Public ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True}
+        Public ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
 
         Public Sub New()
             Controls.Add(Grid)
@@ -29,6 +29,7 @@ Namespace Microsoft.Reporting.WinForms
                     Next
                 End If
             End If
+            Grid.DataSource = Nothing
             Grid.DataSource = shown
         End Sub
     End Class
