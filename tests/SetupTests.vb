@@ -64,7 +64,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub IniDefaultsApplyButtonAndAcceptedCards()
-        Fresh(1)
+        Fresh(1, "SetupPw=abc")
         With DAL.SettingOperations.Settings
             Assert.Equal({"VISA/MC/AMEX/DINERS/DSC/ACH", "https://secure.networkmerchants.com/api/transact.php", "1"}, {.ACCEPTED, .SmsServer, CStr(.qCheckMode)})
             Assert.Equal(Drawing.Color.DodgerBlue.ToArgb(), .BackgroundColor.ToArgb())
@@ -81,6 +81,7 @@ Public Class SetupTests
         End Using
         Assert.Contains("ACCEPTED=VISA/MC/DINERS/DSC/ACH" & vbLf & "[System]", Ini())
         Assert.Contains("SmsPw=pw2", Ini())
+        Assert.Contains("SetupPw=" & vbLf, Ini())
         Assert.False(DAL.CardOperations.CreditCardAccepted("AMEX"))
 
         DAL.SettingOperations = New SettingOperations()
