@@ -141,9 +141,10 @@ Partial Public Class frmMain
             ' other case clears CCN, Last4 and CardType together.
             If .Item("CCN").ToString = "" And txtSmCCN.Text.Trim.Length > 0 Then
                 .Item("CCN") = RSA.Encrypt(txtSmCCN.Text.Trim, PublicKey)
-                ' Short input is padded so the Substring below cannot run out of range. "12"
-                ' becomes "0012", and "4111111111111111" yields "1111".
-                Dim Last4 As String = txtSmCCN.Text.Trim.PadLeft(4, CChar("0"))
+                ' The dashes the card box shows are dropped, and short input is padded so the
+                ' Substring below cannot run out of range. "12" becomes "0012", and
+                ' "3782-8224-6310-005" yields "0005".
+                Dim Last4 As String = CreditCard.StripInvalidCharsFromCreditCardNumber(txtSmCCN.Text.Trim).PadLeft(4, CChar("0"))
                 .Item("Last4") = Last4.Substring(Last4.Length - 4, 4)
                 If .Item("CCN").Length = 0 Then
                     .Item("CardType") = ""

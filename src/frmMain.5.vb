@@ -233,9 +233,9 @@ Partial Public Class frmMain
 
                 dataRow("CCN") = cRSA.Encrypt(txtAmCCN.Text.Trim(), pubKey)
 
-                ' PadLeft makes the Substring safe for short input: "123" becomes "0123", and
-                ' "12345678" yields "5678".
-                Dim Last4 As String = txtAmCCN.Text.Trim.PadLeft(4, "0")
+                ' The card box's dashes are dropped, and PadLeft makes the Substring safe for
+                ' short input: "123" becomes "0123", and "3782-8224-6310-005" yields "0005".
+                Dim Last4 As String = CreditCard.StripInvalidCharsFromCreditCardNumber(txtAmCCN.Text.Trim).PadLeft(4, "0")
                 dataRow("Last4") = Last4.Substring(Last4.Length - 4, 4)
 
                 If dataRow("CCN").Length = 0 Then dataRow("CardType") = "" Else dataRow("CardType") = lblSmCcnType.Text

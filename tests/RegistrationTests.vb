@@ -26,9 +26,9 @@ Public Class RegistrationTests
             Assert.Equal({"You must enter a credit card number."}, Dialogs.Answer(Sub() Register(main, "101", "", "12", "30")))
             Assert.Equal({vbCrLf & "The expiration date cannot be in the past."}, Dialogs.Answer(Sub() Register(main, "101", "4111111111111111", "01", "20")))
             Assert.Empty(Bidders())
-            Assert.Empty(Dialogs.Answer(Sub() Register(main, "101", "4111111111111111", "10", "10")))
+            Assert.Empty(Dialogs.Answer(Sub() Register(main, "101", "3782-8224-6310-005", "10", "10")))
         End Using
-        Assert.Equal("10/10", Bidders().Single()("ExpDate"))
+        Assert.Equal({"10/10", "0005"}, {Bidders().Single()("ExpDate"), Bidders().Single()("Last4")})
     End Sub
 
     <Fact>
