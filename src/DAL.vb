@@ -85,15 +85,6 @@ Module DAL
 
         LogPath = System.IO.Path.Combine(ExePath, "Log")
 
-        If InStr(message, "qCheck.cEpn+EpnException", vbTextCompare) = 0 Then
-
-            MsgBox("qCheck has failed and will exit.  Please check the installation directory for log data.", MsgBoxStyle.Critical, "Contact support.")
-
-            ' Runs before the Log folder check, so SaveScreen creates the folder itself. The name
-            ' parts are not zero-padded, so 14:05 gives "14-5".
-            SaveScreen(String.Format(System.IO.Path.Combine(LogPath, String.Format("Error_{0}_{1}_{2}_{3}.jpg", DateTime.Now.Year.ToString, DateTime.Now.Month.ToString, DateTime.Now.Day.ToString, DateTime.Now.Hour.ToString + "-" + DateTime.Now.Minute.ToString))))
-        End If
-
         ' check if the folder exists
         If Not (System.IO.Directory.Exists(LogPath)) Then
             System.IO.Directory.CreateDirectory(LogPath)
@@ -133,6 +124,15 @@ Module DAL
                 sw.Dispose()
             End If
         End Try
+
+        If InStr(message, "qCheck.cEpn+EpnException", vbTextCompare) = 0 Then
+
+            MsgBox("qCheck has failed and will exit.  Please check the installation directory for log data.", MsgBoxStyle.Critical, "Contact support.")
+
+            ' Runs after the log is written, so a capture that fails cannot lose it. The name
+            ' parts are not zero-padded, so 14:05 gives "14-5".
+            SaveScreen(String.Format(System.IO.Path.Combine(LogPath, String.Format("Error_{0}_{1}_{2}_{3}.jpg", DateTime.Now.Year.ToString, DateTime.Now.Month.ToString, DateTime.Now.Day.ToString, DateTime.Now.Hour.ToString + "-" + DateTime.Now.Minute.ToString))))
+        End If
 
         ' Exit only closes the message loops, so code after the call to log still runs when
         ' control returns.
