@@ -13,7 +13,6 @@ Public Class frmCheckout
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        mBidders = bidders
         cboBidder.DisplayMember = "BidNum"
         cboBidder.ValueMember = "BidNum"
         cboBidder.DataSource = bidders.CopyToDataTable()
@@ -90,14 +89,15 @@ Public Class frmCheckout
         Dim foundBidder As DataRow
         Dim dbid As String
 
-        ' Rows are checked in grid order, and the first amount above its limit (0 is no limit, as
-        ' elsewhere) stops the update with that row scrolled into view and selected.
+        ' Rows are checked in grid order against the Limit and Amount typed in the grid, and the
+        ' first amount above its limit (0 is no limit, as elsewhere) stops the update with that
+        ' row scrolled into view and selected, before anything is written.
         For i As Integer = 0 To grd.Rows.Count - 1
             ' Cells(0) is the hidden DBID column; users reordering columns changes only display
             ' order, not this index.
             dbid = grd.Rows(i).Cells(0).Value.ToString()
 
-            foundBidder = (From bidder In mBidders _
+            foundBidder = (From bidder In CType(grd.DataSource, DataTable).AsEnumerable() _
                    Where New Guid(bidder.Item("DBID").ToString()) = New Guid(dbid) _
                    Select bidder).FirstOrDefault()
 
@@ -111,6 +111,11 @@ Public Class frmCheckout
                 End If
             End If
 
+        Next
+
+        ' The grid's rows are written back to qCheck.DB by their DBID.
+        For i As Integer = 0 To grd.Rows.Count - 1
+            Call New CSVData().UpdateCSV(CType(grd.Rows(i).DataBoundItem, DataRowView).Row)
         Next
 
         Me.Close()

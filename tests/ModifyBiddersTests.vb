@@ -84,13 +84,23 @@ Public Class ModifyBiddersTests
             Assert.Equal("WHITE", Stored("103")("LastName"))
         End Using
 
-        Dim limited = TestProgram.Bidders().Where(Function(b) b("BidNum").ToString() = "101").ToList()
-        limited(0)("Limit") = "20"
-        Using checkout As New frmCheckout(limited)
+        Using checkout As New frmCheckout(TestProgram.Bidders().Where(Function(b) b("BidNum").ToString() = "102").ToList())
             checkout.Show()
+            Dim typeAmount = Sub(amount As String)
+                                 checkout.grd.CurrentCell = checkout.grd("colAmount", 0)
+                                 checkout.grd.BeginEdit(True)
+                                 checkout.grd.EditingControl.Text = amount
+                                 checkout.grd.EndEdit()
+                             End Sub
+            typeAmount("60")
             Assert.Equal({"Amount greater than Limit Amount"}, Dialogs.Answer(Sub() checkout.btnUpdate.PerformClick()))
             Assert.True(checkout.Visible)
+            Assert.Equal("0", Stored("102")("Amount"))
+            typeAmount("45")
+            checkout.btnUpdate.PerformClick()
+            Assert.False(checkout.Visible)
         End Using
+        Assert.Equal("45", Stored("102")("Amount"))
     End Sub
 
 End Class
