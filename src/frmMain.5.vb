@@ -117,10 +117,12 @@ Partial Public Class frmMain
                 mBatchProcessing = New frmBatchProcessing((mCommandLineMode), qcheckId, localDb)
 
                 ' ShowDialog blocks until the batch form is closed; the refreshes run only after
-                ' that.
+                ' that. The run then ends once this form's Load has returned: a form closed inside
+                ' its own Load cannot be shown.
                 mBatchProcessing.ShowDialog(Me)
                 Me.Refresh()
                 mBatchProcessing.Refresh()
+                BeginInvoke(New MethodInvoker(AddressOf Application.Exit))
 
 
         End Select

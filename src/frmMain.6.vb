@@ -374,16 +374,6 @@ Partial Public Class frmMain
         Exit Sub
     End Sub
 
-    ' Closes application if in command line mode.
-    Private Sub mBatchProcessing_FormClosed(sender As Object, e As FormClosedEventArgs) Handles mBatchProcessing.FormClosed
-        ' Only the batch command-line modes end the app when the batch form closes. The other
-        ' modes keep the main form open.
-        If mCommandLineMode = CommandLineModeEnum.GetAllQcheckID Or _
-            mCommandLineMode = CommandLineModeEnum.ProcessCharges Then
-            Application.Exit()
-        End If
-    End Sub
-
     Private Sub txtSmCcnFirstName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSmCcnFirstName.LostFocus
         B_first = False
     End Sub

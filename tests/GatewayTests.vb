@@ -99,8 +99,21 @@ Public Class GatewayTests
         Using main = StartMain()
             Register(main, "202", "5555555555554444", "11", "29")
         End Using
-        Dialogs.Answer(Sub() Call New frmBatchProcessing(frmMain.CommandLineModeEnum.GetAllQcheckID).Show())
+        ' Run as its callers run it: the exe in a folder of its own, with its own TMPDIR.
+        Dim runDir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
+        For Each f In Directory.GetFiles(InstallPath)
+            File.Copy(f, Path.Combine(runDir, Path.GetFileName(f)))
+        Next
+        Dim start As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(runDir, "qCheck.exe") & """ CMD=GET-ALL-QID U=demo P=secret") With {.UseShellExecute = False}
+        start.EnvironmentVariables("TMPDIR") = runDir
+        Using run = Diagnostics.Process.Start(start)
+            Assert.True(run.WaitForExit(60000))
+            Assert.Equal(0, run.ExitCode)
+        End Using
+        File.Copy(Path.Combine(runDir, "qCheck.DB"), InstallPath & "qCheck.DB", True)
+        Directory.Delete(runDir, True)
         Assert.Equal({"Created", ""}, {Row("202")("Result"), Row("201")("Result")})
+        Assert.True(IsNumeric(Row("202")("qCheckID")))
 
         SetAmount("201", "15")
         SetAmount("202", "30")
