@@ -259,7 +259,9 @@ Public Class BidderOperations
 
             ' Begin the transaction
             Using TheScope As TransactionScope = DAL.Transaction
-                If bClearExisting Then DeleteAllBidders()
+                ' The emptied database is loaded again, so its old rows are neither matched nor
+                ' saved back.
+                If bClearExisting Then DeleteAllBidders() : MyCSV.LoadCSV(GetInstallPath() & "\qCheck.DB", True)
 
                 While sr.Peek > -1
                     ' Read a line
@@ -432,12 +434,12 @@ Public Class BidderOperations
         Dim sw As StreamWriter = Nothing
         Dim bSuccess As Boolean = False
         ' Before exporting a Backup should have been made. verify that to see what it was called
-        Dim strBackupFileName As String = sPath.Replace(".csv", ".csv.bak")
+        Dim strBackupFileName As String = sPath & ".bak"
 
 
         ' The current file is moved to .bak before writing, e.g. Bidderlist.csv becomes
-        ' Bidderlist.csv.bak. On success the .bak is deleted; on any failure it is moved back over
-        ' the partial file, so the previous export survives.
+        ' Bidderlist.csv.bak, whatever the extension's case. On success the .bak is deleted; on
+        ' any failure it is moved back over the partial file, so the previous export survives.
         Try
 
             ' open the specified csv file
@@ -534,7 +536,7 @@ Public Class BidderOperations
         Dim sw As StreamWriter = Nothing
         Dim bSuccess As Boolean = False
         ' Before exporting a Backup should have been made. verify that to see what it was called
-        Dim strBackupFileName As String = sPath.Replace(".csv", ".csv.bak")
+        Dim strBackupFileName As String = sPath & ".bak"
 
 
         ' Same .bak scheme as ExportBidders.
@@ -771,14 +773,14 @@ Again:
                     bdr2 = NoNulls(NewBidder())
                     bdr2.Item(0) = Guid.Empty
                     bdr2.Item(1) = bdrsnew(offset)(1)
-                    ' Column 2 is the source value when no row has this BidNum, otherwise the
-                    ' source value plus 1. Example: source 3 with an existing row for that BidNum
-                    ' gives 4.
+                    ' Column 2 is the source value when no row has this BidNum, otherwise one above
+                    ' the highest existing one. Example: existing rows 1 and 2 for that BidNum give
+                    ' 3.
                     If cntr = Nothing Then
                         bdr2.Item(2) = bdrsnew(offset)(2)   '' Set to the same number, only the first one is correct
                     Else
-                        '' If the bidder exists then extend the number (bug in autobid number)
-                        bdr2.Item(2) = Convert.ToInt32(bdrsnew(offset)(2) + 1)
+                        '' If the bidder exists then extend the number
+                        bdr2.Item(2) = Convert.ToInt32(cntr) + 1
                     End If
 
                     bdr2.Item(10) = bdrsnew(offset)(10)

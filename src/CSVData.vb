@@ -51,47 +51,53 @@ Public Class CSVData
         End If
         dsCSV = New DataSet("CSV")
         dsCSV.Tables.Add("Bidders")
-        Dim srIn As New System.IO.StreamReader(CSVFile)
         Dim sData As String
         Dim AddRow As DataRow
         Dim dc As Integer
         Dim bBuildStruct As Boolean
         bBuildStruct = True
 
-        Do While srIn.Peek() > -1
-            sData = srIn.ReadLine()
-            ProcessLine(sData)
-            ' Only the first line decides the column count. With a header, its fields become the
-            ' column names; otherwise the columns are named Column0, Column1 and so on.
-            If bBuildStruct Then
-                For dc = 0 To mData.GetUpperBound(0)
-                    If mHeader Then
-                        dsCSV.Tables("Bidders").Columns.Add(mData(dc), GetType(String))
-                    Else
-                        dsCSV.Tables("Bidders").Columns.Add("Column" & dc, GetType(String))
-                    End If
-                Next dc
-            End If
-            ' A later line with more fields than columns throws inside this Try and is dropped
-            ' silently. A line with fewer fields leaves its remaining columns null.
-            Try
-                'if the headers are rows too, then without this if table data will be +1 than it meant to be.
-                If Not (bBuildStruct And mHeader) Then
-                    AddRow = dsCSV.Tables("Bidders").NewRow
-                    'Add the row to the table
+        ' The reader is closed on every exit, so a failed load leaves the file unlocked.
+        Using srIn As New System.IO.StreamReader(CSVFile)
+            Do While srIn.Peek() > -1
+                sData = srIn.ReadLine()
+                ProcessLine(sData)
+                ' Blank lines hold no fields and are skipped, a blank first line included.
+                If mData Is Nothing Then Continue Do
+                ' Only the first line decides the column count. With a header, its fields become
+                ' the column names; otherwise the columns are named Column0, Column1 and so on.
+                If bBuildStruct Then
                     For dc = 0 To mData.GetUpperBound(0)
-                        AddRow.Item(dc) = mData(dc)
+                        If mHeader Then
+                            dsCSV.Tables("Bidders").Columns.Add(mData(dc), GetType(String))
+                        Else
+                            dsCSV.Tables("Bidders").Columns.Add("Column" & dc, GetType(String))
+                        End If
                     Next dc
-                    dsCSV.Tables("Bidders").Rows.Add(AddRow)
-                    ' Each row is accepted as it is added, so a freshly loaded table reports no
-                    ' pending changes.
-                    dsCSV.AcceptChanges()
                 End If
-                bBuildStruct = False
-            Catch ex As Exception
-            End Try
-        Loop
-        srIn.Close()
+                ' A later line with more fields than columns throws inside this Try; it is skipped
+                ' with a message that names its first field. A line with fewer fields leaves its
+                ' remaining columns null.
+                Try
+                    'if the headers are rows too, then without this if table data will be +1 than it meant to be.
+                    If Not (bBuildStruct And mHeader) Then
+                        AddRow = dsCSV.Tables("Bidders").NewRow
+                        'Add the row to the table
+                        For dc = 0 To mData.GetUpperBound(0)
+                            AddRow.Item(dc) = mData(dc)
+                        Next dc
+                        dsCSV.Tables("Bidders").Rows.Add(AddRow)
+                        ' Each row is accepted as it is added, so a freshly loaded table reports
+                        ' no pending changes.
+                        dsCSV.AcceptChanges()
+                    End If
+                    bBuildStruct = False
+                Catch ex As Exception
+                    MsgBox("A line of " & CSVFile & " has " & mData.Length & " columns when " & dsCSV.Tables("Bidders").Columns.Count &
+                           " are expected and was skipped: " & mData(0), MsgBoxStyle.Exclamation, "skipping line")
+                End Try
+            Loop
+        End Using
     End Sub
 
     Public Sub LoadCSV(ByVal CSVFile As String, ByVal Separator As Char)
@@ -137,9 +143,11 @@ Public Class CSVData
     ''' </summary>
     Private Sub ProcessLine(ByVal sLine As String)
         mData = Nothing
-        'Tabs are replaced by spaces
-        sLine = sLine.Replace(vbTab, Space(4))
-        sLine = sLine.Trim()
+        'Tabs are replaced by spaces, unless they are the separator
+        If mSeparator <> ControlChars.Tab Then sLine = sLine.Replace(vbTab, Space(4))
+        ' Only spaces are trimmed from the line, so a tab separator at either end keeps its
+        ' empty field.
+        sLine = sLine.Trim(" "c)
         Dim sColVal As String
         Dim lMatch As Match
         Dim lMatches As MatchCollection
@@ -182,7 +190,7 @@ Public Class CSVData
 
             ' Trimming also removes spaces inside the qualifiers, so " x " is read as x.
             sColVal = sColVal.Trim
-            sLine = sLine.Trim
+            sLine = sLine.Trim(" "c)
             'Add sColVal to mData.  Basically, we create the mData variable as needed, and
             'then expand the array into a format that we can redim preserve for the next loop
             If mData Is Nothing Then
@@ -325,11 +333,11 @@ Public Class CSVData
         drc = 0
         For Each colName In dsCSV.Tables("Bidders").Columns
             If sHeader = Nothing Then
-                ' The header is always joined with commas and ends with one, whatever mSeparator
-                ' is. On reload, the trailing comma adds no column.
-                sHeader = colName.ColumnName & ","
+                ' The header is joined with mSeparator, like the rows, and ends with one. On
+                ' reload, the trailing separator adds no column.
+                sHeader = colName.ColumnName & mSeparator
             Else
-                sHeader = sHeader & colName.ColumnName & ","
+                sHeader = sHeader & colName.ColumnName & mSeparator
             End If
             drc += 1
         Next

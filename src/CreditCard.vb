@@ -33,8 +33,9 @@ Public Class CreditCard
         End Get
         Set(value As String)
             ' A number that fails the check digit test is dropped without an error, and the
-            ' previous value stays.
-            If validateCCNumber(value) Then
+            ' previous value stays. Spaces and dashes are left out of the test, so
+            ' "4111-1111-1111-1111" passes as the number it shows.
+            If validateCCNumber(StripInvalidCharsFromCreditCardNumber(value)) Then
                 Me._cardNumber = value
             End If
         End Set

@@ -131,7 +131,7 @@ Module DAL
 
             ' Runs after the log is written, so a capture that fails cannot lose it. The name
             ' parts are not zero-padded, so 14:05 gives "14-5".
-            SaveScreen(String.Format(System.IO.Path.Combine(LogPath, String.Format("Error_{0}_{1}_{2}_{3}.jpg", DateTime.Now.Year.ToString, DateTime.Now.Month.ToString, DateTime.Now.Day.ToString, DateTime.Now.Hour.ToString + "-" + DateTime.Now.Minute.ToString))))
+            SaveScreen(String.Format(System.IO.Path.Combine(LogPath, String.Format("Error_{0}_{1}_{2}_{3}.png", DateTime.Now.Year.ToString, DateTime.Now.Month.ToString, DateTime.Now.Day.ToString, DateTime.Now.Hour.ToString + "-" + DateTime.Now.Minute.ToString))))
         End If
 
         ' Exit only closes the message loops, so code after the call to log still runs when

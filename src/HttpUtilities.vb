@@ -8,14 +8,16 @@ Imports System.Xml
 Public Class HttpUtilities
 
 	''' <summary>
-	''' The request goes out as a GET, and the body is read back as text.
+	''' The request goes out as a GET with the parameters as its query, and the body is read
+	''' back as text. The response is closed once read, which frees its connection.
 	''' </summary>
 	Public Shared Function HttpPosterByGET(ByVal requestUrl As String, ByVal parameters As String) As String
 		Dim response As String = Nothing
-		Dim request As WebRequest = WebRequest.Create(requestUrl)
-		Dim webResponse As WebResponse = request.GetResponse()
-		Dim streamReader As New StreamReader(webResponse.GetResponseStream())
-		response = streamReader.ReadToEnd()
+		Dim request As WebRequest = WebRequest.Create(If(parameters = "", requestUrl, requestUrl & "?" & parameters))
+		Using webResponse As WebResponse = request.GetResponse()
+			Dim streamReader As New StreamReader(webResponse.GetResponseStream())
+			response = streamReader.ReadToEnd()
+		End Using
 		Return response
 	End Function
 

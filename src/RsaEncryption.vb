@@ -25,10 +25,11 @@ Public Class RsaEncryption
     ''' Text is encoded as UTF-16 and padded with PKCS#1 v1.5. With the default 1024-bit key, input
     ''' is capped at 117 bytes (58 characters), and the Base64 output is 172 characters. A value
     ''' longer than 20 characters is already ciphertext, as cEpn.GetQcheckID tells them apart, and
-    ''' comes back as it is, so rows read from qCheck.DB can be written back unchanged.
+    ''' comes back as it is, so rows read from qCheck.DB can be written back unchanged. An empty
+    ''' value, a row with no card, also stays empty.
     ''' </summary>
     Function Encrypt(ByVal ValueToEncrypt As String, ByVal sPublicKey As String) As String
-        If ValueToEncrypt.Length > 20 Then Return ValueToEncrypt
+        If ValueToEncrypt = "" OrElse ValueToEncrypt.Length > 20 Then Return ValueToEncrypt
         Dim UniCode As New UnicodeEncoding
         Dim ByteData() As Byte = UniCode.GetBytes(ValueToEncrypt)
         Dim RSACrypto As New RSACryptoServiceProvider

@@ -72,7 +72,7 @@ Public Class SettingOperations
       Try
         ' Attempt to open the file exclusively.
         Using fs As New FileStream(fullPath, _
-            FileMode.Open, FileAccess.ReadWrite, _
+            FileMode.OpenOrCreate, FileAccess.ReadWrite, _
             FileShare.None, 100)
           ' Reading one byte proves the handle works. An empty file returns -1 here without
           ' throwing.
@@ -119,8 +119,8 @@ Public Class SettingOperations
     End If
     Dim builder As New System.Text.StringBuilder
 
-    ' ACCEPTED must be set before saving, because Split on Nothing throws. GetSettings leaves it
-    ' unset.
+    ' ACCEPTED must be set before saving, because Split on Nothing throws. GetSettings starts it
+    ' at ALLCards.
     Dim CreditCards() As String = DAL.SettingOperations.Settings.ACCEPTED.Split("/"c)
     builder.AppendLine("--List of supported credit cards seperated by ''/''")
     builder.AppendLine("[Credit Card]")
@@ -173,8 +173,8 @@ Public Class SettingOperations
     End With
 
     Dim successful As Boolean = False
-    ' The file must already exist, because WaitForFile opens it with FileMode.Open. A missing
-    ' file uses up all 11 tries and the save returns False.
+    ' WaitForFile opens the file with FileMode.OpenOrCreate, so a missing file is created empty
+    ' on the first try and then written below.
     successful = WaitForFile(InstallPath)
     If successful Then
       ' The writer overwrites the whole file. The old contents survive only in the .bak copy
@@ -193,6 +193,7 @@ Public Class SettingOperations
 
   Public Function LoadGeneralSettings() As Boolean
     Dim result As Boolean = False
+    Dim reader As StreamReader = Nothing
     Try
       Dim InstallPath As String = DAL.GetInstallPath()
       If Not InstallPath.EndsWith("\") Then InstallPath &= "\"
@@ -203,7 +204,7 @@ Public Class SettingOperations
       End If
 
       GeneralSettings = New cGeneralSettings()
-      Dim reader As StreamReader = New StreamReader(InstallPath)
+      reader = New StreamReader(InstallPath)
 
       While reader.Peek() > -1
         Dim line As String = reader.ReadLine
@@ -226,9 +227,9 @@ Public Class SettingOperations
             ' [System] must stay the last section; the writer below always puts it last.
             While reader.Peek() > -1
               line = reader.ReadLine
-              ' Only the text between the first and second "=" is kept, so a value that itself
-              ' contains "=" is cut short. Lines without "=" are skipped.
-              Dim data() As String = line.Split("="c)
+              ' The line is split at its first "=" only, so a value that itself contains "=" is
+              ' kept whole. Lines without "=" are skipped.
+              Dim data() As String = line.Split({"="c}, 2)
               If data.Length > 1 Then
 
                 With DAL.SettingOperations.Settings
@@ -344,6 +345,8 @@ Public Class SettingOperations
 
       result = True
     Catch ex As Exception
+      ' A failed read still releases the file, so a later save can open it.
+      If reader IsNot Nothing Then reader.Close()
       DAL.log(ex.Message.ToString())
       If ex.InnerException IsNot Nothing Then
         MsgBox(ex.InnerException.ToString)
@@ -364,6 +367,7 @@ Public Class SettingOperations
       NewSettings = New My_Settings
       With NewSettings
         .DBID = Guid.NewGuid
+        .ACCEPTED = ALLCards
         .SetupPw = ""
         .SmsClientCode = ""
         .SmsServer = ""

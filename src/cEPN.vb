@@ -71,10 +71,12 @@ Public Class cEpn
         Dim exp, m As Short
         Dim exp2, privateKey, encryptedRequest As String
         Dim resultSplit(), request, arrTmp(), tmp As String
-        Dim e As cEpn.EpnException
+        Dim e As Exception
         '-------------------
 
         request = ""
+        ' Nulls become "" (0 for Limit and Amount) before any field is read into the request.
+        bidder = DAL.BidderOperations.NoNulls(bidder)
 
         Dim rsa As New RsaEncryption
         privateKey = My.Settings.Item("PrivateKey")
@@ -119,7 +121,8 @@ Public Class cEpn
         AddValueToRequestFromDataRow("email", request, bidder, "email")
         AddValueToRequestFromDataRow("phone", request, bidder, "phone")
 
-        ' Only the post is guarded, so a parse error below is not caught here.
+        ' Only the post is guarded, so a parse error below is not caught here. Any failure of the
+        ' post, a refused connection or a timeout alike, shows the message and returns "Error".
         Try
             encryptedRequest = HttpUtilities.HttpPosterByPOST(msServiceAddress, request)
         Catch e
@@ -127,8 +130,6 @@ Public Class cEpn
             GetQcheckID = "Error"
             Exit Function
         End Try
-
-        bidder = DAL.BidderOperations.NoNulls(bidder)
 
         ' The reply is read as "&"-separated key=value pairs without unescaping. The first
         ' customer_vault_id decides the result, and a missing value or an extra "=" gives "Error".
@@ -194,7 +195,8 @@ Public Class cEpn
         Try
             AddValueToRequest("username", mClientCode, data)
             AddValueToRequest("password", mPassword, data)
-            AddValueToRequest("amount", ChargeAmount.ToString, data)
+            ' The gateway reads a "." decimal point, whatever the machine's culture.
+            AddValueToRequest("amount", ChargeAmount.ToString(Globalization.CultureInfo.InvariantCulture), data)
             AddValueToRequest("customer_vault_id", qCheckID, data)
 
             encryptedData = HttpUtilities.HttpPosterByPOST(msServiceAddress, data)

@@ -2,5 +2,5 @@
 ''' The accepted card list as LoadGeneralSettings reads it from qCheck.ini.
 ''' </summary>
 Public Class cGeneralSettings
-    Public sCreditCards() As String
+    Public sCreditCards() As String = {}
 End Class

@@ -40,11 +40,14 @@ Public Class frmBatchProcessing
 
         Me.Bdrs.Processing.Clear()
         ' A file row is shown only when its first column matches a bidder from the open batch. The
-        ' grid therefore shows the file's values, not those held in mBidders.
+        ' grid therefore shows the file's values, not those held in mBidders. A blank Limit, as a
+        ' cleared one is saved, means no limit and is loaded as empty; AcceptChanges drops the
+        ' blank text, which ImportRow would otherwise copy into the money column too.
         For Each r As DataRow In csvData.CSVDataSet.Tables(0).Rows
             For Each t As DataRow In NewTable.Rows
                 If t.Item(0).ToString = r.Item(0).ToString Then
 
+                    If r.Item(9).ToString = "" Then r.Item(9) = DBNull.Value : r.AcceptChanges()
                     Me.Bdrs.Processing.ImportRow(r)
 
                 End If
@@ -96,6 +99,7 @@ Public Class frmBatchProcessing
             For Each t As DataRow In NewTable.Rows
                 If t.Item(0).ToString = r.Item(0).ToString Then
 
+                    If r.Item(9).ToString = "" Then r.Item(9) = DBNull.Value : r.AcceptChanges()
                     Me.Bdrs.Processing.ImportRow(r)
 
                 End If
@@ -243,17 +247,19 @@ Public Class frmBatchProcessing
 
                 Catch epnex As cEpn.EpnException
 
-                    ' errorCnt counts only the "Error" return, so bidders caught here are not part
-                    ' of the count in the summary.
+                    ' Bidders caught here count as failures in the summary, like the "Error"
+                    ' return.
                     DAL.log(epnex.ToString)
                     row("Result") = "Error"
                     row("ErrorMessage") = epnex.Message
+                    errorCnt += 1
 
                 Catch ex As Exception
 
                     row("Result") = "NetworkError"
                     row("ErrorMessage") = "See Log for error details"
                     DAL.log(ex.ToString)
+                    errorCnt += 1
                 End Try
 
 
@@ -323,7 +329,9 @@ Public Class frmBatchProcessing
         Dim j As Integer = 0
         For j = 0 To grd.Rows.Count - 1
 
-            If CType(grd.Rows(j).Cells(12).Value, Double) > CType(grd.Rows(j).Cells(10).Value, Double) And CType(grd.Rows(j).Cells(10).Value, Double) <> 0 Then
+            ' A blank limit, like 0, means no limit.
+            Dim limit As Double = If(grd.Rows(j).Cells(10).Value.ToString = "", CType(0.0, Double), CType(grd.Rows(j).Cells(10).Value, Double))
+            If CType(grd.Rows(j).Cells(12).Value, Double) > limit And limit <> 0 Then
 
                 MsgBox("Amount Greater Than Limit Amount." & vbCrLf & vbCrLf & "Bidder Number " _
                        & grd.Rows(j).Cells(1).Value.ToString, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Amount Greater Than Limit")
@@ -479,8 +487,9 @@ Public Class frmBatchProcessing
 
 
             Next
-            ' This notice depends only on non-numeric returns; declined rows do not raise it.
-            If errorCnt <> 0 Then
+            ' This notice depends only on non-numeric returns; declined rows do not raise it. A
+            ' command-line run shows no boxes.
+            If errorCnt <> 0 And mCommandLineMode = frmMain.CommandLineModeEnum.None Then
                     MsgBox("qCheck was unable to process your charges." & vbCrLf & "Please contact RALBETO at 800-555-0100 to ensure" & vbCrLf & _
                                     "that your account is enabled." & vbCrLf & vbCrLf & "Once confirmed, please try again." , , "ACH Account may not be set up.")
           
@@ -491,7 +500,7 @@ Public Class frmBatchProcessing
             MsgBox(ex.Message)
         Finally
                 ' Finally runs on every exit, including Exit Try and caught errors, so the summary
-                ' box always appears, even in command-line mode.
+                ' box always appears, except in command-line mode, which runs unattended.
                 Cursor.Current = Cursors.Default
                 DAL.BidderOperations.ExportCardList()
                 GetData2()
@@ -501,9 +510,11 @@ Public Class frmBatchProcessing
             wasWere = If(counter > 1 Or counter = 0, "transactions were", "transaction was")
 
             ' The total has no currency format, so 12.5 shows as "$12.5".
-            MessageBox.Show(counter & " " & wasWere & " Successfully charged." & vbCrLf & vbCrLf & _
-                            "Total Charges Processed: $" & total, _
-                        "Process Charges Complete", MessageBoxButtons.OK)
+            If mCommandLineMode = frmMain.CommandLineModeEnum.None Then
+                MessageBox.Show(counter & " " & wasWere & " Successfully charged." & vbCrLf & vbCrLf & _
+                                "Total Charges Processed: $" & total, _
+                            "Process Charges Complete", MessageBoxButtons.OK)
+            End If
 
         End Try
     End Sub
@@ -533,11 +544,12 @@ Public Class frmBatchProcessing
 
             For i As Integer = 0 To NewTable.Rows.Count - 1
 
-                ' Only rows whose Amount differs from the loaded bidder row are written, compared
-                ' as Decimal. A Limit edit on its own is not saved here.
-                If CType(row(11), Decimal) <> CType(NewTable.Rows(i).Item(11), Decimal) And row(0).ToString = NewTable.Rows(i).Item(0).ToString Then
+                ' Only rows whose Amount (compared as Decimal) or Limit differs from the loaded
+                ' bidder row are written, with both values from the grid.
+                If (CType(row(11), Decimal) <> CType(NewTable.Rows(i).Item(11), Decimal) Or row(9).ToString <> NewTable.Rows(i).Item(9).ToString) And row(0).ToString = NewTable.Rows(i).Item(0).ToString Then
 
                     row(11) = NewTable.Rows(i).Item(11)
+                    row(9) = NewTable.Rows(i).Item(9)
 
                     Dim CsvData2 As New CSVData
                     CsvData2.LoadCSV(DAL.GetInstallPath & "\qCheck.DB", True)
@@ -583,17 +595,20 @@ Public Class frmBatchProcessing
 
     Private Sub btnFirstItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirstItem.Click
 
+        If grd.RowCount = 0 Then Exit Sub
         grd.Rows(0).Selected = True
 
     End Sub
 
     Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
 
+        If grd.RowCount = 0 Then Exit Sub
         grd.Rows(grd.RowCount - 1).Selected = True
 
     End Sub
 
     Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
+        If grd.RowCount = 0 Then Exit Sub
         Try
             ' Full-row selection fills SelectedRows. When nothing is selected, or the new index is
             ' past either end, the Catch selects the first row. Next on the last row therefore
@@ -608,6 +623,7 @@ Public Class frmBatchProcessing
     End Sub
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
+        If grd.RowCount = 0 Then Exit Sub
         Try
             grd.SelectionMode = DataGridViewSelectionMode.FullRowSelect
             Dim rowIndex As Integer = grd.SelectedRows(0).Index + 1

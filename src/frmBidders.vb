@@ -62,10 +62,11 @@ Public Class frmBidders
                 ' Column 0 is DBID. A file row is imported once for every row in driverDt1 with
                 ' the same DBID.
                 If b(0).ToString = a(0).ToString Then
-                    ' File column 9 holds Limit. A zero limit is cleared so the grid shows a blank
-                    ' cell; blank and zero both mean no cap when saving.
-                    If a(9) = 0 Then
+                    ' File column 9 holds Limit. A zero or blank limit is cleared so the grid shows
+                    ' a blank cell; blank and zero both mean no cap when saving.
+                    If Val(a(9)) = 0 Then
                         a(9) = Nothing
+                        a.AcceptChanges()
                     End If
                     Me.Bdrs.Bidders.ImportRow(a)
                 End If
@@ -386,6 +387,7 @@ Public Class frmBidders
         End If
         mCheckout = New frmCheckout(bidders)
         mCheckout.ShowDialog(Me)
+        mCheckout.Dispose()
     End Sub
 
     ''' <summary>
@@ -406,15 +408,24 @@ Public Class frmBidders
         txtFindBidNum.Text = ""
     End Sub
 
+    ''' <summary>
+    ''' Each step moves the current cell as well as the selection, so RowEnter shows the bidder
+    ''' stepped to and Update and Delete act on it. An empty grid has nothing to step to.
+    ''' </summary>
     Private Sub btnFirstItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirstItem.Click
+        If grd.RowCount = 0 Then Exit Sub
+        grd.CurrentCell = grd.Item(1, 0)
         grd.Rows(0).Selected = True
     End Sub
 
     Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
+        If grd.RowCount = 0 Then Exit Sub
+        grd.CurrentCell = grd.Item(1, grd.RowCount - 1)
         grd.Rows(grd.RowCount - 1).Selected = True
     End Sub
 
     Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
+        If grd.RowCount = 0 Then Exit Sub
         Try
             ' SelectedRows holds rows only in full-row mode.
             grd.SelectionMode = DataGridViewSelectionMode.FullRowSelect
@@ -425,9 +436,11 @@ Public Class frmBidders
         Catch ex As Exception
             grd.Rows(0).Selected = True
         End Try
+        grd.CurrentCell = grd.Item(1, grd.SelectedRows(0).Index)
     End Sub
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
+        If grd.RowCount = 0 Then Exit Sub
         Try
             grd.SelectionMode = DataGridViewSelectionMode.FullRowSelect
             Dim rowIndex As Integer = grd.SelectedRows(0).Index + 1
@@ -435,6 +448,7 @@ Public Class frmBidders
         Catch ex As Exception
             grd.Rows(0).Selected = True
         End Try
+        grd.CurrentCell = grd.Item(1, grd.SelectedRows(0).Index)
     End Sub
 
     Private Sub grd_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grd.CellValidating

@@ -185,6 +185,7 @@ Partial Public Class frmMain
             If DAL.SettingOperations.LoadGeneralSettings = False Then
                 MsgBox("Application Settings Could Not Be Loaded", MsgBoxStyle.Exclamation, "Settings Could Not Be Loaded")
                 Application.Exit()
+                Exit Sub
             End If
             Console.WriteLine(DAL.SettingOperations.Settings.ACCEPTED)
             ' Both unattended modes force qCheck mode whatever is saved, so the Sm controls are

@@ -99,7 +99,8 @@ Partial Public Class frmMain
             If (cc.Focused = True) Then
                 Return cc
             End If
-            If (cc.Controls.Count > 0) Then
+            ' A container without the focused control leaves the search to its later siblings.
+            If (cc.Controls.Count > 0) AndAlso getfocusedcontrol(cc.Controls) IsNot Nothing Then
                 Return getfocusedcontrol(cc.Controls)
             End If
         End While

@@ -42,9 +42,11 @@ Partial Public Class frmMain
             Else
                 .Item("OrderNo") = 1
             End If
-            ' An order number above 1 always gets a fresh DBID, even for an existing record, so
-            ' each extra payment source becomes a separate row under the same bid number.
-            If .Item("OrderNo") > 1 Then .Item("DBID") = Guid.NewGuid()
+            ' An order number above 1 gets a fresh DBID when its DBID is stored under another
+            ' order number, so each extra payment source becomes a separate row under the same
+            ' bid number. A stored row keeps its DBID and is updated in place.
+            Dim stored As DataRow = DAL.BidderOperations.GetBidder(.Item("DBID").ToString)
+            If .Item("OrderNo") > 1 And stored IsNot Nothing AndAlso stored("OrderNo").ToString <> .Item("OrderNo").ToString Then .Item("DBID") = Guid.NewGuid()
 
 
             'CARD DATA SECTION
@@ -137,8 +139,9 @@ Partial Public Class frmMain
             .Item("Zipcode") = txtSmZip.Text.Trim
             .Item("Country") = cboSmCountry.Text
 
-            ' A number is encrypted only when the record holds no CCN yet and one was typed. Any
-            ' other case clears CCN, Last4 and CardType together.
+            ' A number is encrypted only when the record holds no CCN yet and one was typed. With
+            ' no number typed, CCN, Last4 and CardType are cleared together; a stored card, which
+            ' the locked box shows by its Last4, is kept.
             If .Item("CCN").ToString = "" And txtSmCCN.Text.Trim.Length > 0 Then
                 .Item("CCN") = RSA.Encrypt(txtSmCCN.Text.Trim, PublicKey)
                 ' The dashes the card box shows are dropped, and short input is padded so the
@@ -153,7 +156,7 @@ Partial Public Class frmMain
                     ' value by now.
                     .Item("CardType") = CreditCard.DetermineCreditCardType(txtSmCCN.Text.Trim)
                 End If
-            Else
+            ElseIf txtSmCCN.Text.Trim.Length = 0 Then
                 .Item("CCN") = ""
                 .Item("Last4") = ""
                 .Item("CardType") = ""
@@ -196,10 +199,11 @@ Partial Public Class frmMain
             End If
             ' A blank order box leaves the record's current OrderNo in place.
             If txtSmOrderNumber.Text <> "" Then .Item("OrderNo") = txtSmOrderNumber.Text
-            ' An order number above 1 always gets a fresh DBID, even if the record already had
-            ' one, so each extra payment source for a bid number becomes its own row instead of
-            ' replacing the first.
-            If .Item("OrderNo") > 1 Then .Item("DBID") = Guid.NewGuid()
+            ' An order number above 1 gets a fresh DBID when its DBID is stored under another
+            ' order number, so each extra payment source for a bid number becomes its own row
+            ' instead of replacing the first. A stored row keeps its DBID and is updated in place.
+            Dim stored As DataRow = DAL.BidderOperations.GetBidder(.Item("DBID").ToString)
+            If .Item("OrderNo") > 1 And stored IsNot Nothing AndAlso stored("OrderNo").ToString <> .Item("OrderNo").ToString Then .Item("DBID") = Guid.NewGuid()
 
             'CARD DATA SECTION
             outputArray(0) = .Item("DBID")

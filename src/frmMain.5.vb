@@ -229,7 +229,7 @@ Partial Public Class frmMain
             dataRow("Zipcode") = txtAmZip.Text.Trim
             dataRow("Country") = Me.cboAmCountry.Text
 
-            'CCN INFO hereon
+            'CCN INFO hereon; a card the row already holds is kept while a number is typed
             If dataRow("CCN") = "" And Me.txtAmCCN.Text.Trim.Length > 0 Then
                 Dim cRSA As New RsaEncryption
 
@@ -241,7 +241,7 @@ Partial Public Class frmMain
                 dataRow("Last4") = Last4.Substring(Last4.Length - 4, 4)
 
                 If dataRow("CCN").Length = 0 Then dataRow("CardType") = "" Else dataRow("CardType") = lblSmCcnType.Text
-            Else
+            ElseIf Me.txtAmCCN.Text.Trim.Length = 0 Then
                 dataRow("CCN") = ""
                 dataRow("Last4") = ""
                 dataRow("CardType") = "ECheck"

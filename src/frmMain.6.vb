@@ -323,21 +323,27 @@ Partial Public Class frmMain
 
         If textBox.Text.Length = 0 Then Exit Sub
 
-        CreditCard.ValidateCCYear(textBox.Text)
+        ' A year or month that does not validate is shown in the label instead of being thrown.
+        Try
+            CreditCard.ValidateCCYear(textBox.Text)
 
-        'Checking if enter month and make sure the year is not expired
-        If monthTextBox.Text.Length > 0 Then
-            Dim expDate As Date
-            ' Expects a two-digit year, so "27" becomes 2027 and month "3" gives 1 March 2027.
-            ' Because the date is the 1st of the month, a card counts as expired from the 2nd of
-            ' its expiry month.
-            expDate = New Date(Int32.Parse("20" + textBox.Text), Int32.Parse(monthTextBox.Text), 1)
+            'Checking if enter month and make sure the year is not expired
+            If monthTextBox.Text.Length > 0 Then
+                Dim expDate As Date
+                ' Expects a two-digit year, so "27" becomes 2027 and month "3" gives 1 March 2027.
+                ' A card stays valid to the end of its expiry month, so it counts as expired from
+                ' the 1st of the month after.
+                expDate = New Date(2000 + Int32.Parse(textBox.Text), Int32.Parse(monthTextBox.Text), 1)
 
-            If expDate < Date.Now Then
-                lblForErrorMessage.Text = "Expired credit card"
-                lblForErrorMessage.Visible = True
+                If expDate.AddMonths(1) <= Date.Now Then
+                    lblForErrorMessage.Text = "Expired credit card"
+                    lblForErrorMessage.Visible = True
+                End If
             End If
-        End If
+        Catch ex As Exception
+            lblForErrorMessage.Text = ex.Message
+            lblForErrorMessage.Visible = True
+        End Try
     End Sub
 
     Private Sub GenericMonth_LeaveHandler(ByVal textBox As TextBox, _
@@ -348,20 +354,25 @@ Partial Public Class frmMain
 
         If textBox.Text.Length = 0 Then Exit Sub
 
-        CreditCard.ValidateCCMonth(textBox.Text)
+        Try
+            CreditCard.ValidateCCMonth(textBox.Text)
 
-        'Checking if enter year and make sure the month is not expired
-        If yearTextBox.Text.Length > 0 Then
-            Dim expDate As Date
-            ' Same rule as the year handler. The year is prefixed with "20" and the 1st of the
-            ' month is compared with now.
-            expDate = New Date(Int32.Parse("20" + yearTextBox.Text), Int32.Parse(textBox.Text), 1)
+            'Checking if enter year and make sure the month is not expired
+            If yearTextBox.Text.Length > 0 Then
+                Dim expDate As Date
+                ' Same rule as the year handler. The year is taken as 20yy and the end of the
+                ' month is compared with now.
+                expDate = New Date(2000 + Int32.Parse(yearTextBox.Text), Int32.Parse(textBox.Text), 1)
 
-            If expDate < Date.Now Then
-                lblForErrorMessage.Text = "Expired credit card"
-                lblForErrorMessage.Visible = True
+                If expDate.AddMonths(1) <= Date.Now Then
+                    lblForErrorMessage.Text = "Expired credit card"
+                    lblForErrorMessage.Visible = True
+                End If
             End If
-        End If
+        Catch ex As Exception
+            lblForErrorMessage.Text = ex.Message
+            lblForErrorMessage.Visible = True
+        End Try
     End Sub
 
     Private Sub GenericCCN_EnterHandler(ByVal textBox As TextBox)
@@ -559,15 +570,16 @@ Partial Public Class frmMain
     Public Sub validateState(ByVal control As ComboBox)
         Dim stateText As String
         stateText = control.Text
-        ' Non-letters are replaced with the null character rather than removed, so the text keeps
-        ' its length.
+        ' Non-letters are marked with the null character, which is left out of the text, and the
+        ' caret goes back to the end of what remains.
         Dim letters() As Char = CType(stateText, Char())
         'validate state is an abbreviation of letters only
         Dim a As Integer
         For a = 0 To letters.Length - 1
             If Char.IsLetter(letters(a)) = False Then
                 letters(a) = Nothing
-                control.Text = New String(letters)
+                control.Text = New String(letters).Replace(vbNullChar, "")
+                control.SelectionStart = control.Text.Length
             End If
         Next
 
@@ -611,18 +623,26 @@ Partial Public Class frmMain
             Try
                 Select Case qCheckMode
                     Case (1)
-                        txtSmCCN.Text = CreditCard.FormatCreditCard(txtSmCCN.Text)
-                        ' Setting Text moves the caret, so it is put back at the end for further
-                        ' typing.
-                        txtSmCCN.Select(txtSmCCN.Text.Length, 0)
+                        ' Text already grouped is left alone, so a caret or selection placed in it
+                        ' stays where the user put it.
+                        If txtSmCCN.Text <> CreditCard.FormatCreditCard(txtSmCCN.Text) Then
+                            txtSmCCN.Text = CreditCard.FormatCreditCard(txtSmCCN.Text)
+                            ' Setting Text moves the caret, so it is put back at the end for further
+                            ' typing.
+                            txtSmCCN.Select(txtSmCCN.Text.Length, 0)
+                        End If
                         ccType = CreditCard.DetermineCreditCardType(txtSmCCN.Text)
                     Case (2)
-                        txtAmCCN.Text = CreditCard.FormatCreditCard(txtAmCCN.Text)
-                        txtAmCCN.Select(txtAmCCN.Text.Length, 0)
+                        If txtAmCCN.Text <> CreditCard.FormatCreditCard(txtAmCCN.Text) Then
+                            txtAmCCN.Text = CreditCard.FormatCreditCard(txtAmCCN.Text)
+                            txtAmCCN.Select(txtAmCCN.Text.Length, 0)
+                        End If
                         ccType = CreditCard.DetermineCreditCardType(txtAmCCN.Text)
                     Case (3)
-                        txtAmCCN.Text = CreditCard.FormatCreditCard(txtAmCCN.Text)
-                        txtAmCCN.Select(txtAmCCN.Text.Length, 0)
+                        If txtAmCCN.Text <> CreditCard.FormatCreditCard(txtAmCCN.Text) Then
+                            txtAmCCN.Text = CreditCard.FormatCreditCard(txtAmCCN.Text)
+                            txtAmCCN.Select(txtAmCCN.Text.Length, 0)
+                        End If
                         ccType = CreditCard.DetermineCreditCardType(txtAmCCN.Text)
                 End Select
 

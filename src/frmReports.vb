@@ -58,11 +58,11 @@ Public Class frmReports
                 Bdrs.Bidders.Clear()
 
                 'Add the missing columns. Keeping the correct column order in the output
-                For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
-                    For Each ThereRow As DataRow In TmpTable.Rows
+                For Each ThereRow As DataRow In TmpTable.Rows
+                    For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
                         ' Rows are copied from the CSV table so every CSV column appears in the
                         ' report. A CSV row is copied once for each filtered row whose first
-                        ' column text equals its own, and rows come out in CSV order.
+                        ' column text equals its own, and rows come out in the sorted order.
                         If ThereRow(0).ToString = MyRow(0).ToString Then
                             Bdrs.Bidders.ImportRow(MyRow)
                         End If
@@ -162,8 +162,8 @@ Public Class frmReports
                 Bdrs.Bidders.Clear()
 
                 'Add the missing columns. Keeping the correct column order in the output
-                For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
-                    For Each ThereRow As DataRow In MyTable.Rows
+                For Each ThereRow As DataRow In MyTable.Rows
+                    For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
                         If ThereRow(0).ToString = MyRow(0).ToString Then
                             Bdrs.Bidders.ImportRow(MyRow)
                         End If
@@ -198,8 +198,8 @@ Public Class frmReports
                 Bdrs.Bidders.Clear()
 
                 'Add the missing columns. Keeping the correct column order in the output
-                For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
-                    For Each ThereRow As DataRow In MyTable.Rows
+                For Each ThereRow As DataRow In MyTable.Rows
+                    For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
                         If ThereRow(0).ToString = MyRow(0).ToString Then
                             Bdrs.Bidders.ImportRow(MyRow)
                         End If
@@ -234,8 +234,8 @@ Public Class frmReports
                 Bdrs.Bidders.Clear()
 
                 'Add the missing columns. Keeping the correct column order in the output
-                For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
-                    For Each ThereRow As DataRow In MyTable.Rows
+                For Each ThereRow As DataRow In MyTable.Rows
+                    For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
                         If ThereRow(0).ToString = MyRow(0).ToString Then
                             Bdrs.Bidders.ImportRow(MyRow)
                         End If
@@ -271,8 +271,8 @@ Public Class frmReports
                 Bdrs.Bidders.Clear()
 
                 'Add the missing columns. Keeping the correct column order in the output
-                For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
-                    For Each ThereRow As DataRow In MyTable.Rows
+                For Each ThereRow As DataRow In MyTable.Rows
+                    For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
                         If ThereRow(0).ToString = MyRow(0).ToString Then
                             Bdrs.Bidders.ImportRow(MyRow)
                         End If
@@ -308,8 +308,8 @@ Public Class frmReports
                 Bdrs.Bidders.Clear()
 
                 'Add the missing columns. Keeping the correct column order in the output
-                For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
-                    For Each ThereRow As DataRow In MyTable.Rows
+                For Each ThereRow As DataRow In MyTable.Rows
+                    For Each MyRow As DataRow In CData.CSVDataSet.Tables(0).Rows
                         If ThereRow(0).ToString = MyRow(0).ToString Then
                             Bdrs.Bidders.ImportRow(MyRow)
                         End If
@@ -389,9 +389,10 @@ Public Class frmReports
                     Next
                 End If
 
-                ' This data source is the filtered list of rows rather than the Bidders table, so
-                ' bidders with a single entry never reach the report.
-                reportDataSource = New Microsoft.Reporting.WinForms.ReportDataSource("dsSplitBidderList", FinalSortedList)
+                ' This data source is a table of the filtered rows rather than the Bidders table, so
+                ' bidders with a single entry never reach the report; as a table its fields carry
+                ' the column names.
+                reportDataSource = New Microsoft.Reporting.WinForms.ReportDataSource("dsSplitBidderList", If(FinalSortedList.Count > 0, FinalSortedList.CopyToDataTable(), Bdrs.Bidders.Clone()))
 
         End Select
 

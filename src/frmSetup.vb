@@ -206,7 +206,7 @@ Public Class frmSetup
         Dim filePath As String = Application.StartupPath & "\qCheck.bak"
         Dim dlg As New SaveFileDialog
         dlg.InitialDirectory = Application.StartupPath
-        dlg.Filter = "bak files (*.bak)|.bak"
+        dlg.Filter = "bak files (*.bak)|*.bak"
 
         dlg.CheckPathExists = False
         dlg.CheckFileExists = False
@@ -363,7 +363,7 @@ Public Class frmSetup
             blnBackup = True
             Dim dlg As New SaveFileDialog
             dlg.InitialDirectory = Application.StartupPath
-            dlg.Filter = "bak files (*.bak)|.bak"
+            dlg.Filter = "bak files (*.bak)|*.bak"
 
             dlg.CheckPathExists = False
             dlg.CheckFileExists = False
@@ -429,7 +429,7 @@ Public Class frmSetup
                 'We want to backup
                 Dim dlg As New SaveFileDialog
                 dlg.InitialDirectory = Application.StartupPath
-                dlg.Filter = "bak files (*.bak)|.bak"
+                dlg.Filter = "bak files (*.bak)|*.bak"
 
                 dlg.CheckPathExists = False
                 dlg.CheckFileExists = False
@@ -470,12 +470,12 @@ Public Class frmSetup
                         MsgBox(ret.ToString & " Record(s) Were Deleted." & Environment.NewLine & "Database Cleared", MsgBoxStyle.Information, "Database Cleared")
                     End If
                 End If
-                ' After a clear, 100 is saved and reloaded, but the box shows 1. Save writes the
-                ' box back into AutoBidNumber, so saving after a clear stores 1, not 100.
+                ' After a clear, 100 is saved and reloaded, and the box shows it too, so a later
+                ' Save writes 100 back into AutoBidNumber.
                 DAL.SettingOperations.Settings.AutoBidNumber = 100
                 DAL.SettingOperations.SaveGeneralSettings()
                 DAL.SettingOperations.LoadGeneralSettings()
-                Me.numAutoBidNumber.Value = 1
+                Me.numAutoBidNumber.Value = DAL.SettingOperations.Settings.AutoBidNumber
                 Me.Refresh()
 
             Catch ex As Exception

@@ -4,7 +4,9 @@ Public Class frmqCheckID
 
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' Runs on every tick, so the number is regrouped continuously while typing.
+        ' Runs on every tick, so the number is regrouped continuously while typing. Text already
+        ' grouped is left alone, so a caret or selection placed in it stays.
+        If txtIdCCN.Text = FormatCreditCard(txtIdCCN.Text) Then Exit Sub
         txtIdCCN.Text = FormatCreditCard(txtIdCCN.Text)
         ' Reassigning Text moves the caret; putting it at the end keeps typing appending.
         txtIdCCN.Select(txtIdCCN.Text.Length, 0)

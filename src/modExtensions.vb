@@ -41,7 +41,7 @@ Module modExtensions
                     ' back to a single country name.
                     cb.Items.Add(Country.Abbreviation)
                 Next
-                cb.SelectedText = "USA"
+                cb.SelectedItem = "USA"
                 cb.SelectedValue = "Unites States of America"
             Case LoadComboEnum.CardExpMonth
                 cb.Items.Add("")

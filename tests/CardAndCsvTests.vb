@@ -10,6 +10,7 @@ Public Class CardAndCsvTests
         Assert.True(CreditCard.validateCCNumber("4111111111111111"))
         Assert.False(CreditCard.validateCCNumber("4111111111111112"))
         Assert.Equal("3782-8224-6310-005", CreditCard.FormatCreditCard("378282246310005"))
+        Assert.Equal("4111-1111-1111-1111", New CreditCard("4111-1111-1111-1111", 12, 30, "JOHN", "DOE").CardNumber)
     End Sub
 
     <Fact>
@@ -32,6 +33,27 @@ Public Class CardAndCsvTests
         csv.LoadCSV(file, True)
         Assert.Equal({"x, y", "2", "z"}, csv.CSVDataSet.Tables(0).Rows(0).ItemArray)
         Assert.Equal({"a,b", "c", "d""e"}, BidderOperations.DecodeCSV("""a,b"",c,""d""""e"""))
+    End Sub
+
+    <Fact>
+    Public Sub CsvReadsTabsBlankLinesAndReportsLongLines()
+        TestProgram.Fresh(1)
+        Dim file As String = Path.Combine(TestProgram.InstallPath, "tabs.csv")
+        IO.File.WriteAllText(file, "A" & vbTab & "B" & vbTab & "C" & vbCrLf & "x" & vbTab & vbTab & "z" & vbCrLf)
+        Dim csv As New CSVData
+        For Each pass In {1, 2}
+            Assert.Empty(Dialogs.Answer(Sub() csv.LoadCSV(file, ControlChars.Tab, True)))
+            Assert.Equal({"A", "B", "C"}, csv.CSVDataSet.Tables(0).Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+            Assert.Equal({"x", "", "z"}, csv.CSVDataSet.Tables(0).Rows(0).ItemArray)
+            csv.SaveAsCSV(file)
+        Next
+
+        IO.File.WriteAllText(file, vbCrLf & "A,B" & vbCrLf & "1,2" & vbCrLf & "3,4,5" & vbCrLf)
+        csv = New CSVData
+        Dim said = Dialogs.Answer(Sub() csv.LoadCSV(file, True))
+        Assert.Equal({"1", "2"}, csv.CSVDataSet.Tables(0).Rows.Cast(Of DataRow).Single().ItemArray)
+        Assert.EndsWith("has 3 columns when 2 are expected and was skipped: 3", said.Single())
+        IO.File.Delete(file)
     End Sub
 
 End Class

@@ -44,10 +44,14 @@ Public Class GatewayTests
             Register(main, "101", "4111111111111111", "12", "30")
             Register(main, "102", "4111111111111112", "01", "29")
         End Using
+        AddBidder("103", "1", "LEE")
+        Dim noCard = Row("103")
+        noCard("qCheckID") = "900001"
+        Call New CSVData().UpdateCSV(noCard)
         Dim said As List(Of String)
         Using batch As New frmBatchProcessing(frmMain.CommandLineModeEnum.None, "", "")
             batch.Show()
-            Assert.Equal(2, batch.grd.Rows.Count)
+            Assert.Equal(3, batch.grd.Rows.Count)
             said = Dialogs.Answer(Sub() batch.btnCreateQCheckID.PerformClick())
             Assert.Contains("Payment Information for 1 bidders could not be uploaded.", said.Single())
             Assert.Equal({"Created", "Error"}, {Row("101")("Result"), Row("102")("Result")})
@@ -59,6 +63,7 @@ Public Class GatewayTests
         Assert.Equal("SUCCESS", Row("101")("Result"))
         Assert.StartsWith("Trans Id =", Row("101")("ErrorMessage").ToString())
         Assert.Equal("4111111111111111", New RsaEncryption().Decrypt(Row("101")("CCN"), Global.qCheck.My.Settings.PrivateKey))
+        Assert.Equal("", Row("103")("CCN"))
     End Sub
 
     <Fact>
@@ -74,6 +79,23 @@ Public Class GatewayTests
             Assert.Equal("Amount Greater Than Limit Amount.", Dialogs.Answer(Sub() batch.btnCreateQCheckID.PerformClick()).Single())
         End Using
         Assert.Equal({"", ""}, {Row("101")("qCheckID"), Row("101")("Result")})
+
+        ' A Limit edit alone is written on Exit.
+        Using batch As New frmBatchProcessing(frmMain.CommandLineModeEnum.None, "", "")
+            batch.Show()
+            batch.grd.Rows(0).Cells(10).Value = 50D
+            CType(batch.grd.Rows(0).DataBoundItem, DataRowView).EndEdit()
+            batch.btnExit.PerformClick()
+        End Using
+        Assert.Equal("50", Row("101")("Limit"))
+
+        ' A blank Limit in the grid means no limit.
+        Using batch As New frmBatchProcessing(frmMain.CommandLineModeEnum.None, "", "")
+            batch.Show()
+            batch.grd.Rows(0).Cells(10).Value = DBNull.Value
+            CType(batch.grd.Rows(0).DataBoundItem, DataRowView).EndEdit()
+            Assert.StartsWith("1 transaction was Successfully charged.", Dialogs.Answer(Sub() batch.btnProcessPayments.PerformClick()).Last())
+        End Using
     End Sub
 
     <Fact>
@@ -117,8 +139,8 @@ Public Class GatewayTests
 
         SetAmount("201", "15")
         SetAmount("202", "30")
-        Dim said = Dialogs.Answer(Sub() Call New frmBatchProcessing(frmMain.CommandLineModeEnum.ProcessCharges).Show())
-        Assert.Equal("2 transactions were Successfully charged." & vbCrLf & vbCrLf & "Total Charges Processed: $45", said.Single())
+        ' The unattended run shows no box.
+        Assert.Empty(Dialogs.Answer(Sub() Call New frmBatchProcessing(frmMain.CommandLineModeEnum.ProcessCharges).Show()))
         Assert.Equal({"SUCCESS", "SUCCESS"}, {Row("201")("Result"), Row("202")("Result")})
     End Sub
 
@@ -137,10 +159,33 @@ Public Class GatewayTests
         bidder("CCN") = "4111111111111112"
         Assert.Equal("Error", epn.GetQcheckID(bidder))
         bidder("CCN") = "4111111111111111"
-        Assert.True(IsNumeric(epn.GetQcheckID(bidder)))
+        bidder("StreetAddress2") = DBNull.Value
+        Dim vaultId As String = epn.GetQcheckID(bidder)
+        Assert.True(IsNumeric(vaultId))
+
+        ' The amount goes out with a "." whatever the culture: 450,5 would be read as 4505.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.True(IsNumeric(epn.ChargeBidderByQcheckID(vaultId, 450.5)))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+
         Assert.Equal("Error", New cEpn("demo", "secret", "http://127.0.0.1:8409/").ChargeBidderByQcheckID("1", 10))
         Dim said = Dialogs.Answer(Sub() Assert.Equal("Error", New cEpn("demo", "secret", "http://127.0.0.1:8409/").GetQcheckID(bidder)))
-        Assert.Equal({"A network failure occoured with trying to process your request. Please check your internet connection and try again."}, said)
+        ' A server that answers with an error status is a network failure too.
+        Dim failing As New Net.HttpListener()
+        failing.Prefixes.Add("http://127.0.0.1:8402/")
+        failing.Start()
+        Threading.Tasks.Task.Run(Sub()
+                                     Dim context = failing.GetContext()
+                                     context.Response.StatusCode = 500
+                                     context.Response.Close()
+                                 End Sub)
+        said.AddRange(Dialogs.Answer(Sub() Assert.Equal("Error", New cEpn("demo", "secret", "http://127.0.0.1:8402/").GetQcheckID(bidder))))
+        failing.Stop()
+        Assert.Equal(Enumerable.Repeat("A network failure occoured with trying to process your request. Please check your internet connection and try again.", 2), said)
     End Sub
 
 End Class

@@ -8,7 +8,7 @@ Public Class ModifyBiddersTests
         AddBidder("101", "1", "DOE", amount:="25")
         AddBidder("101", "2", "DOE", amount:="10", cardType:="MC")
         AddBidder("102", "1", "SMITH", limit:="50")
-        AddBidder("9", "1", "BROWN", cardType:="")
+        AddBidder("9", "1", "BROWN", limit:="", cardType:="")
         AddBidder("103", "1", "WHITE", amount:="40")
         Dim bidders As New frmBidders()
         bidders.Show()
@@ -35,6 +35,11 @@ Public Class ModifyBiddersTests
             bidders.txtFindLastName.Text = "JONES"
             Dim said = Dialogs.Answer(Sub() bidders.btnFind.PerformClick(), DialogResult.Yes)
             Assert.Equal("Cannot Find Bidder JONES, Check The Lastname And Try Again", said.Last())
+
+            ' Delete asks about the bidder stepped to.
+            bidders.btnFirstItem.PerformClick()
+            bidders.btnNext.PerformClick()
+            Assert.Contains("For Bid Number: 101 ", Dialogs.Answer(Sub() bidders.btnDelete.PerformClick(), DialogResult.No).Single())
 
             Dim r = RowOf(bidders, 102)
             bidders.grd(11, r).Value = 20D

@@ -27,6 +27,15 @@ Public Class RegistrationTests
             Assert.Equal({vbCrLf & "The expiration date cannot be in the past."}, Dialogs.Answer(Sub() Register(main, "101", "4111111111111111", "01", "20")))
             Assert.Empty(Bidders())
             Assert.Empty(Dialogs.Answer(Sub() Register(main, "101", "3782-8224-6310-005", "10", "10")))
+
+            ' Leaving an expiry box with a value that does not validate shows why in the label.
+            Dim leave = GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            main.cboSmCcnExpYear.Text = "30"
+            For Each typed In {(main.cboSmCcnExpMonth, "13", "Invalid Credit Card Month"), (main.cboSmCcnExpYear, "2030", "Invalid Credit Card Year")}
+                typed.Item1.Text = typed.Item2
+                leave.Invoke(typed.Item1, {EventArgs.Empty})
+                Assert.Equal(typed.Item3, main.lblSmError.Text)
+            Next
         End Using
         Assert.Equal({"10/10", "0005"}, {Bidders().Single()("ExpDate"), Bidders().Single()("Last4")})
     End Sub
@@ -42,6 +51,13 @@ Public Class RegistrationTests
         End Using
         Dim row = Bidders().Single()
         Assert.Equal({"102", "ROE", "NOQC", "", ""}, {row("BidNum"), row("LastName"), row("Status"), row("CCN"), row("CardType")})
+
+        ' A stored second payment source saved again replaces its own row.
+        AddBidder("105", "2", "LEE", cardType:="")
+        Using main = StartMain()
+            Register(main, "105", "4111111111111111", "12", "30")
+        End Using
+        Assert.Equal("VISA", Bidders().Single(Function(b) b("BidNum").ToString() = "105")("CardType"))
     End Sub
 
     ''' <summary>Opens the existing bidder's window by its bid number and presses a button there.</summary>
@@ -152,6 +168,11 @@ Public Class RegistrationTests
         Fresh(2)
         Using main = StartMain()
             EnterPayment(main, 12.5D)
+            ' A caret placed in a number already grouped stays there on the formatting tick.
+            main.txtAmCCN.Text = "4111-1111-1111-1111"
+            main.txtAmCCN.SelectionStart = 3
+            GetType(frmMain).GetMethod("RespondToFormatTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, Nothing)
+            Assert.Equal(3, main.txtAmCCN.SelectionStart)
             main.btnAmStorePaymentInfo.PerformClick()
             Assert.Equal("", main.txtAmCCN.Text)
 

@@ -19,8 +19,7 @@ Public Class ReportsTests
     Private Shared Function Report(ByVal reports As frmReports, ByVal name As String) As String()
         reports.cboReportType.SelectedItem = name
         Dim viewer = reports.ReportViewer1
-        Dim value As Object = viewer.LocalReport.DataSources.Single().Value
-        Dim rows As IEnumerable(Of DataRow) = If(TypeOf value Is DataTable, CType(value, DataTable).DefaultView.Cast(Of DataRowView).Select(Function(v) v.Row), CType(value, IEnumerable(Of DataRow)))
+        Dim rows = CType(viewer.LocalReport.DataSources.Single().Value, DataTable).DefaultView.Cast(Of DataRowView).Select(Function(v) v.Row)
         Return {viewer.LocalReport.ReportEmbeddedResource}.Concat(rows.Select(Function(r) r("BidNum").ToString() & "/" & r("OrderNo").ToString())).ToArray()
     End Function
 
@@ -29,7 +28,7 @@ Public Class ReportsTests
         Using reports = Sample()
             Assert.Equal("No Selection", reports.cboReportType.Text)
             Assert.Empty(reports.ReportViewer1.LocalReport.DataSources)
-            Assert.Equal({"qCheck.BiddersList.rdlc", "101/1", "101/2", "102/1", "9/1", "103/1"}, Report(reports, "Bidder List"))
+            Assert.Equal({"qCheck.BiddersList.rdlc", "101/1", "101/2", "102/1", "103/1", "9/1"}, Report(reports, "Bidder List"))
             Assert.Equal(5, reports.ReportViewer1.Grid.Rows.Count)
             Assert.Equal({"qCheck.StatusList.rdlc", "9/1", "101/1", "101/2", "102/1", "103/1"}, Report(reports, "Status List"))
         End Using
@@ -40,9 +39,9 @@ Public Class ReportsTests
         Using reports = Sample()
             Assert.Equal({"qCheck.ChargeListProcessed.rdlc", "101/1"}, Report(reports, "Charge List Processed"))
             Assert.Equal({"qCheck.ChargeListUnprocessed.rdlc", "101/2", "102/1"}, Report(reports, "Charge List Unprocessed"))
-            Assert.Equal({"qCheck.ChargeListDeclined.rdlc", "9/1", "103/1"}, Report(reports, "Charge List Declined"))
-            Assert.Equal({"qCheck.TotalList.rdlc", "101/1", "101/2", "9/1", "103/1"}, Report(reports, "Total Report"))
-            Assert.Equal({"qCheck.DeclineReport.rdlc", "9/1", "103/1"}, Report(reports, "Decline Report"))
+            Assert.Equal({"qCheck.ChargeListDeclined.rdlc", "103/1", "9/1"}, Report(reports, "Charge List Declined"))
+            Assert.Equal({"qCheck.TotalList.rdlc", "101/1", "101/2", "103/1", "9/1"}, Report(reports, "Total Report"))
+            Assert.Equal({"qCheck.DeclineReport.rdlc", "103/1", "9/1"}, Report(reports, "Decline Report"))
             Assert.Equal({"qCheck.SplitBidderList.rdlc", "101/1", "101/2"}, Report(reports, "Split Bidder List"))
         End Using
     End Sub

@@ -75,18 +75,18 @@ Public Class SetupTests
         Using setup As New frmSetup()
             setup.Show()
             setup.clbPaymentSources.SetItemChecked(2, False)
-            setup.txtSmsPw.Text = "pw2"
+            setup.txtSmsPw.Text = "pw2=x"
             setup.Button1.PerformClick()
             Assert.True(setup.Visible)
         End Using
         Assert.Contains("ACCEPTED=VISA/MC/DINERS/DSC/ACH" & vbLf & "[System]", Ini())
-        Assert.Contains("SmsPw=pw2", Ini())
+        Assert.Contains("SmsPw=pw2=x", Ini())
         Assert.Contains("SetupPw=" & vbLf, Ini())
         Assert.False(DAL.CardOperations.CreditCardAccepted("AMEX"))
 
         DAL.SettingOperations = New SettingOperations()
         DAL.SettingOperations.LoadGeneralSettings()
-        Assert.Equal("VISA/MC/DINERS/DSC/ACH", DAL.SettingOperations.Settings.ACCEPTED)
+        Assert.Equal({"VISA/MC/DINERS/DSC/ACH", "pw2=x"}, {DAL.SettingOperations.Settings.ACCEPTED, DAL.SettingOperations.Settings.SmsPw})
         Using main = StartMain()
             main.txtAmCCN.Text = "378282246310005"
             main.txtAmCardLastName.Text = "DOE"
@@ -96,6 +96,14 @@ Public Class SetupTests
             Assert.Equal("Credit Card Type: AMEX Is Not An Accepted Card", said.First())
         End Using
         Assert.Empty(Bidders())
+
+        ' A first run with no qCheck.ini writes one with every card accepted.
+        File.Delete(InstallPath & "qCheck.ini")
+        DAL.SettingOperations = New SettingOperations()
+        Dim loaded As Boolean
+        Assert.Empty(Dialogs.Answer(Sub() loaded = DAL.SettingOperations.LoadGeneralSettings()))
+        Assert.True(loaded)
+        Assert.Contains("ACCEPTED=VISA/MC/AMEX/DINERS/DSC/ACH" & vbLf, Ini())
     End Sub
 
     <Fact>
@@ -114,6 +122,10 @@ Public Class SetupTests
         Dim exportFile As String = InstallPath & "export.csv"
         Assert.Equal("2 bidders were exported to the file: " & exportFile, DAL.BidderOperations.ExportBidders(exportFile, True))
         Assert.Contains("""302"",""1"",""ANN"",""BAKER""", File.ReadAllText(exportFile))
+        For Each pass In {1, 2}
+            DAL.BidderOperations.ExportBidders(InstallPath & "Bidders.CSV")
+            Assert.Contains("""302"",""1"",""ANN"",""BAKER""", File.ReadAllText(InstallPath & "Bidders.CSV"))
+        Next
 
         Dim other As String = InstallPath & "other.DB"
         File.Copy(InstallPath & "qCheck.DB", other, True)
@@ -124,6 +136,8 @@ Public Class SetupTests
             Assert.Equal("2 Bidders Imported/Merged", DAL.BidderOperations.MergeBiddersFromDatabase(other, owner))
         End Using
         Assert.Equal({"301", "302", "401"}, Bidders().Select(Function(b) CStr(b("BidNum"))).OrderBy(Function(n) n))
+        DAL.BidderOperations.ImportBidders(WriteImport(ImportLine("301", "DAVIS", "QC", "")), True)
+        Assert.Equal("DAVIS", Bidders().Single()("LastName"))
 
         Assert.True(modMain.BackupDatabase(InstallPath & "qCheck.bak"))
         Assert.Equal(File.ReadAllText(InstallPath & "qCheck.DB"), File.ReadAllText(InstallPath & "qCheck.bak"))
@@ -142,7 +156,7 @@ Public Class SetupTests
 
             said = Dialogs.Answer(Sub() setup.btnClearDatabase.PerformClick(), DialogResult.No)
             Assert.Equal("2 Record(s) Were Deleted." & Environment.NewLine & "Database Cleared", said.Last())
-            Assert.Equal(1D, setup.numAutoBidNumber.Value)
+            Assert.Equal(100D, setup.numAutoBidNumber.Value)
         End Using
         Assert.Empty(Bidders())
         Assert.Contains("AutoBidNumber=100" & vbLf, Ini())

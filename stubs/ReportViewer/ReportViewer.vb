@@ -1,6 +1,6 @@
 ' Stand-in for the ReportViewer control (Microsoft.Reporting.WinForms), which no package registry
 ' serves. It renders no report definition: RefreshReport shows the report's name and, in a grid,
-' the rows of the first data source (a DataTable or a list of DataRows) with their columns.
+' the rows of the first data source, a DataTable, with their columns.
 Namespace Microsoft.Reporting.WinForms
 
     Public Class ReportViewer
@@ -17,20 +17,8 @@ Namespace Microsoft.Reporting.WinForms
 
         Public Sub RefreshReport()
             Title.Text = LocalReport.ReportEmbeddedResource
-            Dim shown As DataTable = Nothing
-            If LocalReport.DataSources.Count > 0 Then
-                Dim value As Object = LocalReport.DataSources(0).Value
-                If TypeOf value Is DataTable Then
-                    shown = CType(value, DataTable)
-                ElseIf TypeOf value Is IEnumerable(Of DataRow) Then
-                    For Each row As DataRow In CType(value, IEnumerable(Of DataRow))
-                        If shown Is Nothing Then shown = row.Table.Clone()
-                        shown.ImportRow(row)
-                    Next
-                End If
-            End If
             Grid.DataSource = Nothing
-            Grid.DataSource = shown
+            If LocalReport.DataSources.Count > 0 Then Grid.DataSource = LocalReport.DataSources(0).Value
         End Sub
     End Class
 
