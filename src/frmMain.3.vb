@@ -100,8 +100,9 @@ Partial Public Class frmMain
                 Return cc
             End If
             ' A container without the focused control leaves the search to its later siblings.
-            If (cc.Controls.Count > 0) AndAlso getfocusedcontrol(cc.Controls) IsNot Nothing Then
-                Return getfocusedcontrol(cc.Controls)
+            If (cc.Controls.Count > 0) Then
+                Dim found As Control = getfocusedcontrol(cc.Controls)
+                If found IsNot Nothing Then Return found
             End If
         End While
     End Function

@@ -45,8 +45,10 @@ Partial Public Class frmMain
             ' An order number above 1 gets a fresh DBID when its DBID is stored under another
             ' order number, so each extra payment source becomes a separate row under the same
             ' bid number. A stored row keeps its DBID and is updated in place.
-            Dim stored As DataRow = DAL.BidderOperations.GetBidder(.Item("DBID").ToString)
-            If .Item("OrderNo") > 1 And stored IsNot Nothing AndAlso stored("OrderNo").ToString <> .Item("OrderNo").ToString Then .Item("DBID") = Guid.NewGuid()
+            If .Item("OrderNo") > 1 Then
+                Dim stored As DataRow = DAL.BidderOperations.GetBidder(.Item("DBID").ToString)
+                If stored IsNot Nothing AndAlso stored("OrderNo").ToString <> .Item("OrderNo").ToString Then .Item("DBID") = Guid.NewGuid()
+            End If
 
 
             'CARD DATA SECTION
@@ -202,8 +204,10 @@ Partial Public Class frmMain
             ' An order number above 1 gets a fresh DBID when its DBID is stored under another
             ' order number, so each extra payment source for a bid number becomes its own row
             ' instead of replacing the first. A stored row keeps its DBID and is updated in place.
-            Dim stored As DataRow = DAL.BidderOperations.GetBidder(.Item("DBID").ToString)
-            If .Item("OrderNo") > 1 And stored IsNot Nothing AndAlso stored("OrderNo").ToString <> .Item("OrderNo").ToString Then .Item("DBID") = Guid.NewGuid()
+            If .Item("OrderNo") > 1 Then
+                Dim stored As DataRow = DAL.BidderOperations.GetBidder(.Item("DBID").ToString)
+                If stored IsNot Nothing AndAlso stored("OrderNo").ToString <> .Item("OrderNo").ToString Then .Item("DBID") = Guid.NewGuid()
+            End If
 
             'CARD DATA SECTION
             outputArray(0) = .Item("DBID")
