@@ -23,8 +23,8 @@ Public Class frmBidders
         CenterToParent()
         Call GetData()
 
-        ' The navigation and editing controls are made visible only in mode 3.
-        If DAL.SettingOperations.Settings.qCheckMode = 3 Then
+        ' The navigation and editing controls are made visible only in Cash Register Live mode.
+        If DAL.SettingOperations.Settings.qCheckMode = SettingOperations.qCheckModeEnum.CashRegisterLiveMode Then
             ToolStrip1.Visible = True
             Label5.Visible = True
             Label6.Visible = True

@@ -353,7 +353,7 @@ Partial Public Class frmMain
 
             dataRow = Nothing
 
-            ' StandardMode only stores the entry; nothing is charged.
+            ' Auction mode only stores the entry; nothing is charged.
             Select Case qcheckMode
                 Case SettingOperations.qCheckModeEnum.AuctionMode
 

@@ -617,12 +617,12 @@ Partial Public Class frmMain
         ' Formatting is skipped while a scan is in progress so the swiped text is not reformatted
         ' part-way through.
         If Not mbScanning Then
-            Dim qCheckMode As String = DAL.SettingOperations.Settings.qCheckMode
+            Dim qCheckMode As SettingOperations.qCheckModeEnum = DAL.SettingOperations.Settings.qCheckMode
             Dim ccType As String = ""
 
             Try
                 Select Case qCheckMode
-                    Case (1)
+                    Case SettingOperations.qCheckModeEnum.AuctionMode
                         ' Text already grouped is left alone, so a caret or selection placed in it
                         ' stays where the user put it.
                         If txtSmCCN.Text <> CreditCard.FormatCreditCard(txtSmCCN.Text) Then
@@ -632,13 +632,13 @@ Partial Public Class frmMain
                             txtSmCCN.Select(txtSmCCN.Text.Length, 0)
                         End If
                         ccType = CreditCard.DetermineCreditCardType(txtSmCCN.Text)
-                    Case (2)
+                    Case SettingOperations.qCheckModeEnum.CashRegisterMode
                         If txtAmCCN.Text <> CreditCard.FormatCreditCard(txtAmCCN.Text) Then
                             txtAmCCN.Text = CreditCard.FormatCreditCard(txtAmCCN.Text)
                             txtAmCCN.Select(txtAmCCN.Text.Length, 0)
                         End If
                         ccType = CreditCard.DetermineCreditCardType(txtAmCCN.Text)
-                    Case (3)
+                    Case SettingOperations.qCheckModeEnum.CashRegisterLiveMode
                         If txtAmCCN.Text <> CreditCard.FormatCreditCard(txtAmCCN.Text) Then
                             txtAmCCN.Text = CreditCard.FormatCreditCard(txtAmCCN.Text)
                             txtAmCCN.Select(txtAmCCN.Text.Length, 0)

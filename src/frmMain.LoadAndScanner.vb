@@ -65,7 +65,8 @@ Partial Public Class frmMain
                         If mScannerCommaCount >= 2 Then
 
                             ' The same track data goes to different controls depending on mode.
-                            ' qCheck fills the Sm fields, and both vault modes fill the Am fields.
+                            ' Auction mode fills the Sm fields, and both cash register modes fill
+                            ' the Am fields.
                             Select Case qCheckMode
                                 Case SettingOperations.qCheckModeEnum.AuctionMode
                                     ' The old number is cleared first so a failed parse leaves the
@@ -188,7 +189,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
             Console.WriteLine(DAL.SettingOperations.Settings.ACCEPTED)
-            ' Both unattended modes force qCheck mode whatever is saved, so the Sm controls are
+            ' Both unattended modes force Auction mode whatever is saved, so the Sm controls are
             ' the ones used.
             If mCommandLineMode = CommandLineModeEnum.GetAllQcheckID Or mCommandLineMode = CommandLineModeEnum.ProcessCharges Then
                 DAL.SettingOperations.Settings.qCheckMode = SettingOperations.qCheckModeEnum.AuctionMode

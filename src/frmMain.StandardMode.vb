@@ -124,10 +124,9 @@ Partial Public Class frmMain
             mSetup.ShowDialog(Me)
         End If
 
-        ' A mode value of 1 returns focus to the bidder number box. Every other value focuses
-        ' txtAmCCN.
+        ' Auction mode returns focus to the bidder number box. Every other mode focuses txtAmCCN.
         Select Case DAL.SettingOperations.Settings.qCheckMode
-            Case 1
+            Case qCheckModeEnum.AuctionMode
                 txtSmBidNo.Focus()
             Case Else
                 txtAmCCN.Focus()

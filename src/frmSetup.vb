@@ -68,17 +68,16 @@ Public Class frmSetup
                 .ProxyPw = txtProxyPw.Text.Trim()
                 Int32.TryParse(txtProxyPort.Text, .ProxyPort)
                 .AutoBidNumber = Convert.ToInt32(Me.numAutoBidNumber.Value)
-                ' The numbers 1, 2 and 3 must stay in step with the qCheckModeEnum cases that
-                ' frmSetup_Load maps back to these radio buttons. With no button checked,
-                ' qCheckMode is left unchanged.
+                ' Each radio button stores the qCheckModeEnum case that frmSetup_Load maps back to
+                ' it. With no button checked, qCheckMode is left unchanged.
                 If rbAuctionMode.Checked Then
-                    .qCheckMode = 1
+                    .qCheckMode = SettingOperations.qCheckModeEnum.AuctionMode
                     qCheck.frmMain.txtSmCCN.Focus()
                 ElseIf rbCashRegisterMode.Checked Then
-                    .qCheckMode = 2
+                    .qCheckMode = SettingOperations.qCheckModeEnum.CashRegisterMode
                     qCheck.frmMain.txtAmCCN.Focus()
                 ElseIf rbCashRegisterLiveMode.Checked Then
-                    .qCheckMode = 3
+                    .qCheckMode = SettingOperations.qCheckModeEnum.CashRegisterLiveMode
                     qCheck.frmMain.txtIdCCN.Focus()
                 End If
                 .MainScreenMaximized = Me.chkMainScreenMaximized.Checked
@@ -256,7 +255,7 @@ Public Class frmSetup
 
     ''' <summary>
     ''' This reads the stored mode, not the radio buttons. Closing through Exit without saving acts
-    ''' on the previous mode. Audit mode does nothing here.
+    ''' on the previous mode. Auction mode does nothing here.
     ''' </summary>
     Private Sub frmSetup_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Select Case DAL.SettingOperations.Settings.qCheckMode
@@ -353,10 +352,8 @@ Public Class frmSetup
     Private Sub btnOnlyKeepStatusQcOrQCheckIdIsNotEmpty_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOnlyKeepStatusQcOrQCheckIdIsNotEmpty.Click
         Dim blnBackup As Boolean = False
         Dim filePath As String = Application.StartupPath & "\qCheck.bak"
-        ' The style flags add up to 51: the buttons 1 + 2 give 3, which is Yes/No/Cancel, and the
-        ' icons 16 + 32 give 48, the exclamation icon. So Yes backs up first, No deletes without a
-        ' backup, and Cancel stops here.
-        Dim ans As MsgBoxResult = MsgBox("Do You Want To Make A Backup Of The Database?", MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, "Backup Database?")
+        ' Yes backs up first, No deletes without a backup, and Cancel stops here.
+        Dim ans As MsgBoxResult = MsgBox("Do You Want To Make A Backup Of The Database?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Exclamation, "Backup Database?")
         If ans = MsgBoxResult.Cancel Then Exit Sub 'Operation Aborted
         If ans = MsgBoxResult.Yes Then
             'We want to backup
@@ -419,9 +416,9 @@ Public Class frmSetup
         Next
         If intCntr <> 0 Then
             Dim blnSendMessage As Boolean
-            ' Same flag sum as the prune button, 51: Yes/No/Cancel with the exclamation icon. Yes
-            ' backs up before clearing, No clears without a backup, Cancel stops.
-            Dim ans As MsgBoxResult = MsgBox("Do You Want To Make A Backup Of The Database?", MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, "Backup Database?")
+            ' As with the prune button, Yes backs up before clearing, No clears without a backup,
+            ' Cancel stops.
+            Dim ans As MsgBoxResult = MsgBox("Do You Want To Make A Backup Of The Database?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Exclamation, "Backup Database?")
             If ans = MsgBoxResult.Cancel Then Exit Sub 'Operation Aborted
             If ans = MsgBoxResult.Yes Then
                 blnSendMessage = True
@@ -541,13 +538,13 @@ Public Class frmSetup
                 Int32.TryParse(txtProxyPort.Text, .ProxyPort)
                 .AutoBidNumber = Convert.ToInt32(Me.numAutoBidNumber.Value)
                 If rbAuctionMode.Checked Then
-                    .qCheckMode = 1
+                    .qCheckMode = SettingOperations.qCheckModeEnum.AuctionMode
                     qCheck.frmMain.txtSmCCN.Focus()
                 ElseIf rbCashRegisterMode.Checked Then
-                    .qCheckMode = 2
+                    .qCheckMode = SettingOperations.qCheckModeEnum.CashRegisterMode
                     qCheck.frmMain.txtAmCCN.Focus()
                 ElseIf rbCashRegisterLiveMode.Checked Then
-                    .qCheckMode = 3
+                    .qCheckMode = SettingOperations.qCheckModeEnum.CashRegisterLiveMode
                     qCheck.frmMain.txtIdCCN.Focus()
                 End If
 
