@@ -220,9 +220,9 @@ Public Class BidderOperations
 
         ' Answering No returns "" before anything is loaded or changed.
         If bManualImport Then
-            Dim therr As List(Of DataRow) = GetBidders()
-            If therr.Count > 0 Then
-                If MsgBox("The qCheck Utility currently has " & therr.Count & " bidders." & Environment.NewLine &
+            Dim existing As List(Of DataRow) = GetBidders()
+            If existing.Count > 0 Then
+                If MsgBox("The qCheck Utility currently has " & existing.Count & " bidders." & Environment.NewLine &
                           "Do you wish to import additional bidders?", MsgBoxStyle.YesNo, "Import Confirmation") = MsgBoxResult.No Then
                     Return ""
                 End If
@@ -284,14 +284,14 @@ Public Class BidderOperations
                     ImportCount += 1
 
                     ' Get the values
-                    Dim lastname As String = vals(0)
+                    Dim bidNum As String = vals(0)
                     Dim firstname As String = vals(1)
                     Dim cardZip = vals(6)
                     Dim cardNumber = vals(23)
 
                     ' Look for the row
                     Dim bdr2 = (From b In MyCSV.CSVDataSet.Tables("Bidders")
-                                       Where b.Item(1).ToString = lastname Select b).FirstOrDefault()
+                                       Where b.Item(1).ToString = bidNum Select b).FirstOrDefault()
 
                     ' The first CSV field is matched against column 1 of rows already in the
                     ' database; a match skips the line and leaves the stored row unchanged.

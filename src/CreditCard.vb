@@ -107,9 +107,9 @@ Public Class CreditCard
         ValidateCCYear(Integer.Parse(ccYear))
     End Sub
 
-    Public Shared Sub ValidateCCYear(ByVal ccMonth As Integer)
+    Public Shared Sub ValidateCCYear(ByVal ccYear As Integer)
         ' Two-digit years only: 00 and anything above 99 throw.
-        If (ccMonth < 1) Or (ccMonth > 99) Then
+        If (ccYear < 1) Or (ccYear > 99) Then
             Throw New cEpn.EpnException("Invalid Credit Card Year")
         End If
     End Sub

@@ -68,8 +68,8 @@ Public Class cEpn
     ''' </summary>
     Public Function GetQcheckID(ByVal bidder As DataRow) As String
         Dim arrExp() As String
-        Dim exp, m As Short
-        Dim exp2, privateKey, encryptedRequest As String
+        Dim month, year As Short
+        Dim monthText, privateKey, response As String
         Dim resultSplit(), request, arrTmp(), tmp As String
         Dim e As Exception
         '-------------------
@@ -80,14 +80,14 @@ Public Class cEpn
 
         Dim rsa As New RsaEncryption
         privateKey = My.Settings.Item("PrivateKey")
-        exp = 0
-        m = 0
+        month = 0
+        year = 0
         arrExp = bidder("ExpDate").ToString.Split("/"c)
-        exp = arrExp(0)
+        month = arrExp(0)
         If arrExp(1).Length = 4 Then
-            Short.TryParse(arrExp(1).Substring(2, 2), m)
+            Short.TryParse(arrExp(1).Substring(2, 2), year)
         Else
-            Short.TryParse(arrExp(1), m)
+            Short.TryParse(arrExp(1), year)
         End If
 
         AddValueToRequest("customer_vault", "add_customer", request)
@@ -96,11 +96,11 @@ Public Class cEpn
         AddValueToRequest("payment", "creditcard", request)
 
 
-        exp2 = exp.ToString
+        monthText = month.ToString
 
-        If exp2.Length = 1 Then exp2 = "0" + exp2
+        If monthText.Length = 1 Then monthText = "0" + monthText
 
-        AddValueToRequest("ccexp", (exp2 & m.ToString), request)
+        AddValueToRequest("ccexp", (monthText & year.ToString), request)
         ' A value longer than 20 characters is treated as Base64 ciphertext (172 characters for a
         ' 1024-bit key) because card numbers are shorter. The decrypted number is written back
         ' into the caller's row.
@@ -124,7 +124,7 @@ Public Class cEpn
         ' Only the post is guarded, so a parse error below is not caught here. Any failure of the
         ' post, a refused connection or a timeout alike, shows the message and returns "Error".
         Try
-            encryptedRequest = HttpUtilities.HttpPosterByPOST(msServiceAddress, request)
+            response = HttpUtilities.HttpPosterByPOST(msServiceAddress, request)
         Catch e
             MessageBox.Show("A network failure occoured with trying to process your request. Please check your internet connection and try again.")
             GetQcheckID = "Error"
@@ -133,7 +133,7 @@ Public Class cEpn
 
         ' The reply is read as "&"-separated key=value pairs without unescaping. The first
         ' customer_vault_id decides the result, and a missing value or an extra "=" gives "Error".
-        resultSplit = encryptedRequest.Split(CType("&", Char))
+        resultSplit = response.Split(CType("&", Char))
         For Each tmp In resultSplit
             arrTmp = tmp.Split(CType("=", Char))
 
@@ -185,7 +185,7 @@ Public Class cEpn
     ''' when posting or parsing throws.
     ''' </summary>
     Public Function ChargeBidderByQcheckID(ByVal qCheckID As String, ByVal ChargeAmount As Double) As String
-        Dim data, encryptedData As String
+        Dim data, response As String
         Dim arrContents() As String
         Dim e As System.Exception
 
@@ -199,9 +199,9 @@ Public Class cEpn
             AddValueToRequest("amount", ChargeAmount.ToString(Globalization.CultureInfo.InvariantCulture), data)
             AddValueToRequest("customer_vault_id", qCheckID, data)
 
-            encryptedData = HttpUtilities.HttpPosterByPOST(msServiceAddress, data)
+            response = HttpUtilities.HttpPosterByPOST(msServiceAddress, data)
 
-            arrContents = encryptedData.Split(CType("&", Char))
+            arrContents = response.Split(CType("&", Char))
             If IsSuccessful(arrContents) Then
                 ChargeBidderByQcheckID = GetTransactionCode(arrContents)
             Else

@@ -27,10 +27,10 @@ Public Class frmExistingBidder
         grd.AutoGenerateColumns = False 'Since i used the designer, this line was added automatically so that visual studio won't generate additional columns
         ' Only the second field of the first row is used. The list must not be empty, and that
         ' field must parse as an Integer, or this throws.
-        Dim lDBID As Integer = Convert.ToInt32(Bidders(0)(1).ToString)
+        Dim lBidNum As Integer = Convert.ToInt32(Bidders(0)(1).ToString)
         Dim c As New CSVData
         c.LoadCSV(DAL.GetInstallPath() & "\qCheck.DB", True)
-        mBidders = DAL.BidderOperations.GetBidders(lDBID)
+        mBidders = DAL.BidderOperations.GetBidders(lBidNum)
         For Each Row As DataRow In c.CSVDataSet.Tables(0).Rows
             For Each BidRow As DataRow In mBidders
                 ' A file row is shown only when its first three fields match a looked-up row

@@ -19,8 +19,8 @@ Partial Public Class frmMain
     Private mbScanning As Boolean = False
     Private mbIdMode As Boolean = False
     Private mCommandLineMode As CommandLineModeEnum = CommandLineModeEnum.None
-    Private B_first As Boolean = False
-    Private B_Last As Boolean = False
+    Private mbFirstNameCopied As Boolean = False
+    Private mbLastNameCopied As Boolean = False
 #End Region
 
 #Region "Controls"

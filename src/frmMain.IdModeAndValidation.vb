@@ -91,13 +91,13 @@ Partial Public Class frmMain
             ' The row only ever holds the encrypted card number, never the plain one.
             .Item("CCN") = rsaEncrypt.Encrypt(ccn, pubkey)
 
-            Dim lngth As String
+            Dim Last4 As String
             ' Padding keeps Substring from failing on numbers shorter than four characters. For
             ' example, "12" becomes "0012" and its Last4 is "0012", while "4111111111111111" gives
             ' "1111".
-            lngth = ccn.PadLeft(4, "0"c)
+            Last4 = ccn.PadLeft(4, "0"c)
 
-            .Item("Last4") = lngth.Substring(lngth.Length - 4, 4)
+            .Item("Last4") = Last4.Substring(Last4.Length - 4, 4)
             .Item("CardType") = CreditCard.DetermineCreditCardType(ccn)
             .Item("ExpDate") = cboIdCcnExpMonth.Text & "/" & cboIdCcnExpYear.Text
             .Item("CardFName") = txtIdCardFirstName.Text.Trim
@@ -386,30 +386,30 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub txtSmCcnFirstName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSmCcnFirstName.LostFocus
-        B_first = False
+        mbFirstNameCopied = False
     End Sub
     Private Sub txtSmCcnFirstName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSmCcnFirstName.TextChanged
         ' The card first name is copied into the bidder first name while that field is empty or
         ' still holds an earlier copy. LostFocus clears the flag, so a name typed by hand is not
         ' overwritten later.
-        If txtSmFirstName.Text = "" Or B_first = True Then
+        If txtSmFirstName.Text = "" Or mbFirstNameCopied = True Then
             If Len(txtSmCcnFirstName.Text) > 0 Then
                 txtSmFirstName.Text = txtSmCcnFirstName.Text
-                B_first = True
+                mbFirstNameCopied = True
             End If
 
         End If
     End Sub
     Private Sub txtSmCcnLastName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSmCcnLastName.LostFocus
-        B_Last = False
+        mbLastNameCopied = False
     End Sub
 
     Private Sub txtSmCcnLastName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSmCcnLastName.TextChanged
-        ' Same copy rule as the first name, controlled by B_Last.
-        If txtSmLastName.Text = "" Or B_Last = True Then
+        ' Same copy rule as the first name, controlled by mbLastNameCopied.
+        If txtSmLastName.Text = "" Or mbLastNameCopied = True Then
             If Len(txtSmCcnLastName.Text) > 0 Then
                 txtSmLastName.Text = txtSmCcnLastName.Text
-                B_Last = True
+                mbLastNameCopied = True
             End If
 
         End If
@@ -476,22 +476,22 @@ Partial Public Class frmMain
     ''' characters without a hyphen. With a hyphen, the part from the hyphen to the end must be 5
     ''' characters, so "12345-6789" gives "-6789" and passes. Lengths 1 to 4 fail.
     ''' </summary>
-    Public Sub validateZip(ByVal Mode As TextBox, ByVal Label As Label)
-        Dim indexHyphen As Short = Mode.Text.IndexOf("-")
-        Dim lengthZip As Short = Mode.Text.Length
+    Public Sub validateZip(ByVal zipBox As TextBox, ByVal Label As Label)
+        Dim indexHyphen As Short = zipBox.Text.IndexOf("-")
+        Dim lengthZip As Short = zipBox.Text.Length
         Dim extractZipcode As String
         Dim message As String = "Invalid Zip Code"
-        If Mode.Text.Length = 0 Then
+        If zipBox.Text.Length = 0 Then
             'Do nothing
-        ElseIf Mode.Text.Length = 5 Then
+        ElseIf zipBox.Text.Length = 5 Then
             Label.ForeColor = Color.Black
-        ElseIf Mode.Text.Length > 5 Then
-            If Mode.Text.Contains("-") Then
-                extractZipcode = Mode.Text.Substring(indexHyphen, lengthZip - indexHyphen)
+        ElseIf zipBox.Text.Length > 5 Then
+            If zipBox.Text.Contains("-") Then
+                extractZipcode = zipBox.Text.Substring(indexHyphen, lengthZip - indexHyphen)
                 If extractZipcode.Length <> 5 Then
                     Label.ForeColor = Color.Red
                     MessageBox.Show(message)
-                    Mode.Focus()
+                    zipBox.Focus()
                 Else
                     Label.ForeColor = Color.Black
                 End If
@@ -504,14 +504,14 @@ Partial Public Class frmMain
 
                     Label.ForeColor = Color.Red
                     MessageBox.Show(message)
-                    Mode.Focus()
+                    zipBox.Focus()
                 End If
             End If
 
         Else
             Label.ForeColor = Color.Red
             MessageBox.Show(message)
-            Mode.Focus()
+            zipBox.Focus()
         End If
 
     End Sub
@@ -656,7 +656,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles tmrFormattingCCNumber.Tick
+    Private Sub tmrFormattingCCNumber_Tick(sender As System.Object, e As System.EventArgs) Handles tmrFormattingCCNumber.Tick
         RespondToFormatTick()
     End Sub
 
@@ -714,7 +714,7 @@ Partial Public Class frmMain
         ' swipe starts empty.
         tmrTurnOffScanning.Enabled = False
         mbScanning = False
-        mScannerCommaCount = 0
+        mScannerTrackCount = 0
         mScannerString = ""
 
     End Sub

@@ -43,7 +43,7 @@ Partial Public Class frmMain
                 ' is read. The "%" itself then falls through to Case Else and becomes the first
                 ' character of mScannerString.
                 If e.KeyChar = "%" Then
-                    mScannerCommaCount = 0
+                    mScannerTrackCount = 0
                     mScannerString = ""
                     mbScanning = True
                 End If
@@ -59,10 +59,10 @@ Partial Public Class frmMain
                         ' "?" ends a track and is never added to the buffer. With the "%Track
                         ' 1?Track 2?" layout, the second "?" means both tracks are in, so parsing
                         ' waits for it.
-                        mScannerCommaCount += 1
+                        mScannerTrackCount += 1
                         ' The test is >= rather than =, so any "?" after the second one parses the
                         ' buffer again.
-                        If mScannerCommaCount >= 2 Then
+                        If mScannerTrackCount >= 2 Then
 
                             ' The same track data goes to different controls depending on mode.
                             ' Auction mode fills the Sm fields, and both cash register modes fill

@@ -485,7 +485,7 @@ Partial Public Class frmMain
     ''' False otherwise. For example, month 5 and year 2031 give 1 June 2031. A two-digit year is
     ''' taken as 20yy, so 31 means 2031. A month outside 1–12 makes the Date constructor throw.
     ''' </summary>
-    Private Function ValidateCCMonthAndYearNotInFuture(ByVal month As Integer, ByVal year As Integer) As Boolean
+    Private Function ValidateCCMonthAndYearNotInPast(ByVal month As Integer, ByVal year As Integer) As Boolean
         If month = 10 And year = 10 Then Return True 'special code for night of the event
 
         Dim dApparentExpDate As Date
@@ -530,7 +530,7 @@ Partial Public Class frmMain
             ValidationMessage = ValidationMessage & vbCrLf & "You must enter an expiration date."
             LblSmCcnExpMonth.ForeColor = Color.Red
             boolExpMonthYearFilledOut = False
-        ElseIf Not ValidateCCMonthAndYearNotInFuture(Integer.Parse(cboSmCcnExpMonth.Text), Integer.Parse(cboSmCcnExpYear.Text)) Then 'but make sure that if it wasnt empty, it is valid meaning its not in the past
+        ElseIf Not ValidateCCMonthAndYearNotInPast(Integer.Parse(cboSmCcnExpMonth.Text), Integer.Parse(cboSmCcnExpYear.Text)) Then 'but make sure that if it wasnt empty, it is valid meaning its not in the past
             ValidationMessage = ValidationMessage & vbCrLf & "The expiration date cannot be in the past."
             LblSmCcnExpMonth.ForeColor = Color.Red
             boolExpMonthYearFilledOut = False

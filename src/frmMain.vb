@@ -65,7 +65,7 @@ Partial Public Class frmMain
     'Module Level Variables
 
     Private mScannerString As String
-    Private mScannerCommaCount As Integer    'Used for magellan license driver scanning.
+    Private mScannerTrackCount As Integer    'Used for magellan license driver scanning.
 
     Private mCurrentBidder As DataRow
 
