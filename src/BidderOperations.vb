@@ -215,7 +215,6 @@ Public Class BidderOperations
         Dim res As Boolean = False
         Dim MyCSV As CSVData
         Dim ImportCount As Integer = 0
-        Dim bdrs As New Bdrs
         Dim retMsg As String = ""
 
         ' Answering No returns "" before anything is loaded or changed.
@@ -285,9 +284,6 @@ Public Class BidderOperations
 
                     ' Get the values
                     Dim bidNum As String = vals(0)
-                    Dim firstname As String = vals(1)
-                    Dim cardZip = vals(6)
-                    Dim cardNumber = vals(23)
 
                     ' Look for the row
                     Dim bdr2 = (From b In MyCSV.CSVDataSet.Tables("Bidders")
@@ -650,13 +646,11 @@ Public Class BidderOperations
 ' search restarts from a fresh load; every row with this DBID is removed.
 Again:
             MyCSV.LoadCSV(GetInstallPath() & "\qCheck.DB", True)
-            Dim res As Boolean = False
             For i As Integer = 0 To MyCSV.CSVDataSet.Tables(0).Rows.Count - 1
                 If MyCSV.CSVDataSet.Tables(0).Rows(i).Item(0).ToString() = DBID Then
                     MyCSV.CSVDataSet.Tables(0).Rows.Remove(MyCSV.CSVDataSet.Tables(0).Rows(i))
                     MyCSV.CSVDataSet.AcceptChanges()
                     MyCSV.SaveAsCSV(GetInstallPath() & "\qCheck.DB")
-                    res = True
                     GoTo Again
                 End If
             Next

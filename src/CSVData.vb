@@ -150,7 +150,6 @@ Public Class CSVData
         sLine = sLine.Trim(" "c)
         Dim sColVal As String
         Dim lMatch As Match
-        Dim lMatches As MatchCollection
         Dim nIdx As Integer
         'Main loop.  We continue until we run out of line.
         Do While sLine.Length > 0
@@ -163,7 +162,6 @@ Public Class CSVData
                 ' RightToLeft, the greedy rest group takes as much as it can, so the field ends at
                 ' the first qualifier followed by a separator. For example, "a,b",c yields a,b and
                 ' leaves c.
-                lMatches = regQuote.Matches(sLine)
                 lMatch = regQuote.Match(sLine)
                 sColVal = lMatch.Groups(2).Value
                 sLine = lMatch.Groups(5).Value

@@ -142,7 +142,6 @@ Public Class CreditCard
     End Function
 
     Shared Function DetermineCreditCardType(ByVal CardNumber As String) As String
-        Dim sTemp As String
         Dim iTemp As Integer
         Dim szCardType As String
 
@@ -210,11 +209,10 @@ Public Class CreditCard
         ' Only the text between the ^ separators is used: number, then name, then expiry.
         sCardScan = sCardScan.Replace("%B", "")
 
-        Dim card_info As String = sCardScan
         Dim delimiters_temp() As String
         ' A swipe with fewer than three ^-separated fields throws IndexOutOfRangeException on the
         ' lines below.
-        Dim parsed_temp() As String = card_info.Split("^")
+        Dim parsed_temp() As String = sCardScan.Split("^")
 
         Me.CardNumber = parsed_temp(0).Trim
         Dim sFullCardHolderName As String = parsed_temp(1)
@@ -254,15 +252,12 @@ Public Class CreditCard
             Dim CardNumbercurrentstring() As Integer
             Dim counterset, counterdigit As Integer
             Dim tempcounter1 As Char
-            Dim tempcounter2 As String
             Dim checkstring() As Integer
             Dim resultstring() As Integer
-            Dim tempresultcount, counterresult As Integer
+            Dim tempresultcount As Integer
             Dim tempstring, tempcalc As String
-            Dim tempcounter3, counterdigital, tempcounter4 As Integer
             Dim tempcardcheckletter As Char
-            Dim tempcard As String
-            Dim resultint, cardcheck, result, cardchecknumber, counter2 As Integer
+            Dim resultint, cardcheck As Integer
 
             tempreversed = ""
             For i = 0 To creditCardNumber.Length - 1
@@ -309,7 +304,6 @@ Public Class CreditCard
                 counterdigit = counterdigit + 1
             Next
 
-            counterresult = 0
             tempresultcount = 0
             ' Starts at 1 so the check digit is left out of the sum.
             For i = 1 To resultstring.Length - 1

@@ -222,7 +222,6 @@ Public Class SettingOperations
 
             End If
           Case "[SYSTEM]"
-            Dim ReadLine As New List(Of String)
             ' Everything after [System] up to the end of the file is read as System keys, so
             ' [System] must stay the last section; the writer below always puts it last.
             While reader.Peek() > -1
@@ -372,19 +371,19 @@ Public Class SettingOperations
         .SmsClientCode = ""
         .SmsServer = ""
         .SmsPw = ""
-        .UseProxyServer = CStr(False)
+        .UseProxyServer = "False"
         .ProxyAddress = ""
-        .ProxyPort = CStr(0)
+        .ProxyPort = "0"
         .ProxyUserName = ""
         .ProxyPw = ""
         .ProxyHttp = ""
-        .ProxyHttpPort = CStr(0)
+        .ProxyHttpPort = "0"
         .ProxySecure = ""
-        .ProxySecurePort = CStr(0)
+        .ProxySecurePort = "0"
         .ProxyFtp = ""
-        .ProxyFtpPort = CStr(0)
+        .ProxyFtpPort = "0"
         .ProxySocks = ""
-        .ProxySocksPort = CStr(0)
+        .ProxySocksPort = "0"
         .AutoBidNumber = 0
         .qCheckMode = qCheckModeEnum.AuctionMode
         .AutoBidNumber = 0

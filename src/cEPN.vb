@@ -54,8 +54,7 @@ Public Class cEpn
     ''' Turns "" into Nothing, so blank fields are left out of the request.
     ''' </summary>
     Private Function EmptyToNothingOrValue(ByVal bidder As DataRow, ByVal key As String) As String
-        Dim obj As Object = bidder(key)
-        Dim s As String = obj
+        Dim s As String = bidder(key)
         If s = "" Then
             s = Nothing
         End If
@@ -133,9 +132,9 @@ Public Class cEpn
 
         ' The reply is read as "&"-separated key=value pairs without unescaping. The first
         ' customer_vault_id decides the result, and a missing value or an extra "=" gives "Error".
-        resultSplit = response.Split(CType("&", Char))
+        resultSplit = response.Split("&"c)
         For Each tmp In resultSplit
-            arrTmp = tmp.Split(CType("=", Char))
+            arrTmp = tmp.Split("="c)
 
             If arrTmp(0) = "customer_vault_id" Then
                 If arrTmp.Count = 2 Then
@@ -201,7 +200,7 @@ Public Class cEpn
 
             response = HttpUtilities.HttpPosterByPOST(msServiceAddress, data)
 
-            arrContents = response.Split(CType("&", Char))
+            arrContents = response.Split("&"c)
             If IsSuccessful(arrContents) Then
                 ChargeBidderByQcheckID = GetTransactionCode(arrContents)
             Else
@@ -221,7 +220,7 @@ FaildToSent:
     Public Function GetErrorCode(ByVal responseSubParts() As String) As Integer?
         Dim kvp() As String
         For Each resp In responseSubParts
-            kvp = resp.Split(CType("=", Char))
+            kvp = resp.Split("="c)
             If kvp(0) = "response_code" Then
                 If kvp.Count = 2 Then
                     Return CType(kvp(1), Integer)
@@ -234,7 +233,7 @@ FaildToSent:
     Public Function GetErrorText(ByVal responseSubParts() As String) As String
         Dim kvp() As String
         For Each resp In responseSubParts
-            kvp = resp.Split(CType("=", Char))
+            kvp = resp.Split("="c)
             If kvp(0) = "responsetext" Then
                 If kvp.Count = 2 Then
                     Return kvp(1)
@@ -247,7 +246,7 @@ FaildToSent:
     Public Function GetTransactionCode(ByVal responseSubParts() As String) As String
         Dim kvp() As String
         For Each resp In responseSubParts
-            kvp = resp.Split(CType("=", Char))
+            kvp = resp.Split("="c)
             If kvp(0) = "transactionid" Then
                 If kvp.Count = 2 Then
                     Return kvp(1)
@@ -262,7 +261,7 @@ FaildToSent:
     ''' </summary>
     Public Function IsSuccessful(ByVal responseSubParts() As String) As Boolean
 
-        Return (GetErrorCode(responseSubParts) / CType("100", Double)) = 1
+        Return (GetErrorCode(responseSubParts) / 100) = 1
     End Function
 
     Public Sub New(ByVal clientCode As String, ByVal password As String, ByVal serviceAddress As String)

@@ -87,7 +87,6 @@ Public Class frmBatchProcessing
         NewTable.Clear()
         csvData.LoadCSV(DAL.GetInstallPath & "\qCheck.DB", True)
 
-        Dim rows As DataGridViewRowCollection = grd.Rows
         For Each row As DataGridViewRow In grd.Rows
             Dim drv As DataRowView = row.DataBoundItem
             Dim orderRow As DataRow = drv.Row
@@ -131,7 +130,7 @@ Public Class frmBatchProcessing
         For j = 0 To grd.Rows.Count - 1
 
             Dim amount As Double = CType(grd.Rows(j).Cells(12).Value, Double)
-            Dim limit As Double = If(grd.Rows(j).Cells(10).Value.ToString = "", CType(0.0, Double), CType(grd.Rows(j).Cells(10).Value, Double))
+            Dim limit As Double = If(grd.Rows(j).Cells(10).Value.ToString = "", 0.0, CType(grd.Rows(j).Cells(10).Value, Double))
             ' A limit of 0 or blank means no limit. With amount 150, limit 100 stops the run,
             ' while limit 0 lets it pass.
             If amount > limit And limit <> 0 Then
@@ -220,8 +219,7 @@ Public Class frmBatchProcessing
                 Try
 
                     If Not IsNumeric(row("qCheckID")) Then
-                        Dim qtemp As String = epn.GetQcheckID(row)
-                        row("qCheckID") = qtemp
+                        row("qCheckID") = epn.GetQcheckID(row)
 
                         ' GetQcheckID reports failure by returning "Error", which is stored as the
                         ' ID. It stays non-numeric, so the next run asks again.
@@ -272,7 +270,6 @@ Public Class frmBatchProcessing
 
                 Dim CsvData3 As New CSVData
                 CsvData3.LoadCSV(DAL.GetInstallPath & "\qCheck.DB", True)
-                Dim fnd As Boolean = False
                 For i As Integer = 0 To NewTable.Rows.Count - 1
 
                     If row2(0).ToString = NewTable.Rows(i).Item(0).ToString Then
@@ -289,7 +286,6 @@ Public Class frmBatchProcessing
                                 CsvData3.CSVDataSet.Tables(0).Rows.Add(row2)
                                 CsvData3.CSVDataSet.AcceptChanges()
                                 CsvData3.SaveAsCSV(DAL.GetInstallPath & "\qCheck.DB")
-                                fnd = True
                             End If
                         Next
 
@@ -330,7 +326,7 @@ Public Class frmBatchProcessing
         For j = 0 To grd.Rows.Count - 1
 
             ' A blank limit, like 0, means no limit.
-            Dim limit As Double = If(grd.Rows(j).Cells(10).Value.ToString = "", CType(0.0, Double), CType(grd.Rows(j).Cells(10).Value, Double))
+            Dim limit As Double = If(grd.Rows(j).Cells(10).Value.ToString = "", 0.0, CType(grd.Rows(j).Cells(10).Value, Double))
             If CType(grd.Rows(j).Cells(12).Value, Double) > limit And limit <> 0 Then
 
                 MsgBox("Amount Greater Than Limit Amount." & vbCrLf & vbCrLf & "Bidder Number " _
@@ -458,7 +454,6 @@ Public Class frmBatchProcessing
 
                 Dim CsvData3 As New CSVData
                 CsvData3.LoadCSV(DAL.GetInstallPath & "\qCheck.DB", True)
-                Dim fnd As Boolean = False
                 For i As Integer = 0 To NewTable.Rows.Count - 1
 
                     If row2(0).ToString = NewTable.Rows(i).Item(0).ToString Then

@@ -155,7 +155,6 @@ Public Class frmExistingBidder
         End With
         Dim c As New CSVData
         c.LoadCSV(qCheck.DAL.GetInstallPath() & "\qCheck.DB", True)
-        Dim flag As Boolean = False
         For x As Integer = 0 To c.CSVDataSet.Tables(0).Rows.Count - 1
             If c.CSVDataSet.Tables(0).Rows(x).Item(0).ToString = oID.ToString Then
                 ' The edited row is re-added at the end of the table, so its place in the file
@@ -164,7 +163,6 @@ Public Class frmExistingBidder
                 c.CSVDataSet.Tables(0).Rows.Add(Vals)
                 c.CSVDataSet.AcceptChanges()
                 c.SaveAsCSV(qCheck.DAL.GetInstallPath() & "\qCheck.DB")
-                flag = True
             End If
         Next
 

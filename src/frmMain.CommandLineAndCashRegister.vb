@@ -114,7 +114,7 @@ Partial Public Class frmMain
                 SaveClientCodeAndPasswordToIniFile(txtIdClientCode.Text, txtIdPassword.Text)
 
                 ' qcheckId and localDb are always passed empty from here.
-                mBatchProcessing = New frmBatchProcessing((mCommandLineMode), qcheckId, localDb)
+                mBatchProcessing = New frmBatchProcessing(mCommandLineMode, qcheckId, localDb)
 
                 ' ShowDialog blocks until the batch form is closed; the refreshes run only after
                 ' that. The run then ends once this form's Load has returned: a form closed inside
@@ -514,7 +514,7 @@ Partial Public Class frmMain
     Private Sub numAmAmount_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles numAmAmount.Enter
         ' The length is joined as text with "3", not added. A value of 12.5 gives "4" & "3", so 43
         ' characters from the start are selected.
-        numAmAmount.Select(0, CStr(CStr(numAmAmount.Value.ToString.Length) & CStr(3)))
+        numAmAmount.Select(0, numAmAmount.Value.ToString.Length & "3")
     End Sub
 
 

@@ -62,9 +62,6 @@ Partial Public Class frmMain
         ' into the card number.
         pubkey = CStr(My.MySettings.Default.Item("PublicKey"))
 
-        Dim qCheckMode As SettingOperations.qCheckModeEnum
-        qCheckMode = DAL.SettingOperations.Settings.qCheckMode
-
         If txtIdCardFirstName.Text = "" Then txtIdCardFirstName.Text = " "
 
         With mCurrentBidder
@@ -124,51 +121,46 @@ Partial Public Class frmMain
                 ' qCheck.DB unchanged.
                 .Item("qCheckID") = ePn.GetQcheckID(mCurrentBidder)
 
-                Dim bidderToMatch As DataRow
-                bidderToMatch = mCurrentBidder
-
                 ' These are 32 values, indexes 0 to 31. Rows.Add maps them by position, so their
                 ' order must match the column order of qCheck.DB.
                 Dim fields(31) As Object
 
-                fields(0) = bidderToMatch.Item("DBID")
-                fields(1) = bidderToMatch.Item("BidNum")
+                fields(0) = .Item("DBID")
+                fields(1) = .Item("BidNum")
                 fields(2) = "1"
-                fields(3) = bidderToMatch.Item("FirstName")
-                fields(4) = bidderToMatch.Item("LastName")
-                fields(5) = bidderToMatch.Item("qCheckID")
-                fields(6) = bidderToMatch.Item("CardType")
-                fields(7) = bidderToMatch.Item("Last4")
-                fields(8) = bidderToMatch.Item("ExpDate")
-                fields(9) = bidderToMatch.Item("Limit")
-                fields(10) = bidderToMatch.Item("Status")
-                fields(11) = bidderToMatch.Item("Amount")
-                fields(12) = bidderToMatch.Item("Result")
-                fields(13) = bidderToMatch.Item("CardLName")
-                fields(14) = bidderToMatch.Item("CardFName")
-                fields(15) = bidderToMatch.Item("StreetAddress")
-                fields(16) = bidderToMatch.Item("StreetAddress2")
-                fields(17) = bidderToMatch.Item("City")
-                fields(18) = bidderToMatch.Item("State")
-                fields(19) = bidderToMatch.Item("Zipcode")
-                fields(20) = bidderToMatch.Item("Country")
-                fields(21) = bidderToMatch.Item("Phone")
-                fields(22) = bidderToMatch.Item("Email")
-                fields(23) = bidderToMatch.Item("CheckRoutingNumber")
-                fields(24) = bidderToMatch.Item("AccountNumberLast4")
-                fields(25) = bidderToMatch.Item("CheckNumber")
-                fields(26) = rsaEncrypt.Encrypt(CStr(bidderToMatch.Item("CCN")), pubkey)
-                fields(27) = bidderToMatch.Item("CheckAccountNumber")
-                fields(28) = bidderToMatch.Item("CheckAccountFirstName")
-                fields(29) = bidderToMatch.Item("CheckAccountLastName")
-                fields(30) = bidderToMatch.Item("TableHost")
-                fields(31) = bidderToMatch.Item("ErrorMessage")
+                fields(3) = .Item("FirstName")
+                fields(4) = .Item("LastName")
+                fields(5) = .Item("qCheckID")
+                fields(6) = .Item("CardType")
+                fields(7) = .Item("Last4")
+                fields(8) = .Item("ExpDate")
+                fields(9) = .Item("Limit")
+                fields(10) = .Item("Status")
+                fields(11) = .Item("Amount")
+                fields(12) = .Item("Result")
+                fields(13) = .Item("CardLName")
+                fields(14) = .Item("CardFName")
+                fields(15) = .Item("StreetAddress")
+                fields(16) = .Item("StreetAddress2")
+                fields(17) = .Item("City")
+                fields(18) = .Item("State")
+                fields(19) = .Item("Zipcode")
+                fields(20) = .Item("Country")
+                fields(21) = .Item("Phone")
+                fields(22) = .Item("Email")
+                fields(23) = .Item("CheckRoutingNumber")
+                fields(24) = .Item("AccountNumberLast4")
+                fields(25) = .Item("CheckNumber")
+                fields(26) = rsaEncrypt.Encrypt(CStr(.Item("CCN")), pubkey)
+                fields(27) = .Item("CheckAccountNumber")
+                fields(28) = .Item("CheckAccountFirstName")
+                fields(29) = .Item("CheckAccountLastName")
+                fields(30) = .Item("TableHost")
+                fields(31) = .Item("ErrorMessage")
 
                 Dim csvDt As New CSVData
                 csvDt.LoadCSV(GetInstallPath() + "\qCheck.DB", True)
 
-                Dim done As Boolean
-                done = False
                 For i = 0 To csvDt.CSVDataSet.Tables(0).Rows.Count - 1
                     ' Rows are matched on the first column, DBID. A match is replaced by removing
                     ' it and appending the new values, and the file is saved for each match.
@@ -177,12 +169,8 @@ Partial Public Class frmMain
                         csvDt.CSVDataSet.Tables(0).Rows.Add(fields)
                         csvDt.CSVDataSet.AcceptChanges()
                         csvDt.SaveAsCSV(GetInstallPath() + "\qCheck.DB")
-
-                        done = True
                     End If
                 Next
-
-                bidderToMatch = Nothing
 
                 ' The closing promised here happens at Application.Exit, after the export and the
                 ' reset.
@@ -381,7 +369,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub GenericCCN_LeaveHandler(ByVal textBox As TextBox)
-        textBox.PasswordChar = CStr("*")
+        textBox.PasswordChar = "*"
         Exit Sub
     End Sub
 

@@ -265,7 +265,6 @@ Partial Public Class frmMain
                 btnSmNoPaymentInformation.Visible = True
             End If
             If Bidders.Count = 1 Then
-                Dim tmpBdr As DataRow = Bidders(0)
                 ' A single match with no card number, check account or qCheckID is loaded straight
                 ' into the form. Several matches, or one that already has payment data, go to
                 ' frmExistingBidder instead.
@@ -274,7 +273,6 @@ Partial Public Class frmMain
                     SmDisplayBidder(Bidders(0))
                     Exit Sub
                 End If
-                tmpBdr = Nothing
             End If
 
             mExistingBidder = New frmExistingBidder(Bidders)

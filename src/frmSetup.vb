@@ -30,7 +30,6 @@ Public Class frmSetup
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             If Not ValidateData() Then Exit Sub
-            Dim strAccepted(0) As String
 
             DAL.SettingOperations.Settings.ACCEPTED = ""
 
@@ -506,7 +505,6 @@ Public Class frmSetup
     ''' close the form.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim strAccepted() As String
         Try
             If Not ValidateData() Then Exit Sub
 
