@@ -1,6 +1,6 @@
 Imports qCheck
 
-''' <summary>The card and CSV rules the registration jobs rest on.</summary>
+''' <summary>The card and CSV rules that registration rests on.</summary>
 Public Class CardAndCsvTests
 
     <Fact>

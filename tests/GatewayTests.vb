@@ -1,6 +1,6 @@
 Imports qCheck
 
-''' <summary>Jobs 8, 13 and 15: the jobs that store cards in the gateway's vault and charge them.</summary>
+''' <summary>Storing cards in the gateway's vault and charging them.</summary>
 Public Class GatewayTests
 
     Public Sub New()

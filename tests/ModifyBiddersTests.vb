@@ -1,6 +1,6 @@
 Imports qCheck
 
-''' <summary>Job 12: Modify Bidders and Checkout.</summary>
+''' <summary>Modify Bidders and Checkout.</summary>
 Public Class ModifyBiddersTests
 
     Private Shared Function Sample() As frmBidders

@@ -1,6 +1,6 @@
 Imports qCheck
 
-''' <summary>Jobs 2 to 7: registering attendees and storing payments from the main window.</summary>
+''' <summary>Registering attendees and storing payments from the main window.</summary>
 Public Class RegistrationTests
 
     <Fact>

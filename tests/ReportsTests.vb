@@ -1,6 +1,6 @@
 Imports qCheck
 
-''' <summary>Job 14: the reports, read from what frmReports hands the ReportViewer.</summary>
+''' <summary>The reports, read from what frmReports hands the ReportViewer.</summary>
 Public Class ReportsTests
 
     Private Shared Function Sample() As frmReports

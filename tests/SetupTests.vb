@@ -1,6 +1,6 @@
 Imports qCheck
 
-''' <summary>Jobs 9, 10, 11 and 16: Setup and its tools.</summary>
+''' <summary>Setup and its tools.</summary>
 Public Class SetupTests
 
     Private Shared Function Ini() As String

@@ -2,7 +2,7 @@ Imports System.Collections.ObjectModel
 Imports System.Reflection
 Imports Microsoft.VisualBasic.ApplicationServices
 
-''' <summary>Job 1 (start) and job 17 (exit and logging).</summary>
+''' <summary>Start, exit and logging.</summary>
 Public Class StartAndExitTests
 
     <Fact>

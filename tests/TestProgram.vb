@@ -79,7 +79,7 @@ Public Module TestProgram
     End Sub
 
     ''' <summary>
-    ''' Enters a bid number and registers it with a card, as in job 2; with no bid number, the
+    ''' Enters a bid number and registers it with a card; with no bid number, the
     ''' bidder already on screen.
     ''' </summary>
     Public Sub Register(ByVal main As frmMain, ByVal bidNo As String, ByVal card As String, ByVal month As String, ByVal year As String)
